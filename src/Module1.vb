@@ -1,0 +1,323 @@
+Imports System.IO
+
+Module Module1
+
+    ''' <summary>
+    ''' The ANSI ("A") entry points convert text through the system code page, so the Japanese
+    ''' section and key names must be representable there.
+    ''' </summary>
+    Public Declare Ansi Function WritePrivateProfileString Lib "KERNEL32.DLL" Alias "WritePrivateProfileStringA" (
+    ByVal lpAppName As String,
+    ByVal lpKeyName As String,
+    ByVal lpString As String,
+    ByVal lpFileName As String) As Integer
+
+    Public Declare Ansi Function GetPrivateProfileString Lib "KERNEL32.DLL" Alias "GetPrivateProfileStringA" (
+    ByVal lpAppName As String,
+    ByVal lpKeyName As String,
+    ByVal lpDefault As String,
+    ByVal lpReturnedString As String,
+    ByVal nSize As Integer,
+    ByVal lpFileName As String) As Integer
+
+    Public Function GetIni(ApName As String, KeyName As String, Defaults As String, Filename As String) As String
+        Dim RetStr As String
+        Dim InpStr As String
+        InpStr = Space(255)
+
+        GetPrivateProfileString(ApName, KeyName, Defaults, InpStr, Len(InpStr), Filename)
+        ' The API writes the value plus a terminating null into the 255-character buffer, and
+        ' everything from the first null on is dropped. Values longer than 254 characters come
+        ' back cut short.
+        RetStr = Left(InpStr, InStr(InpStr, Chr(0)) - 1)
+        GetIni = RetStr
+        Exit Function
+
+    End Function
+
+    Public Sub PutIni(ApName As String, KeyName As String, Param As String, Filename As String)
+        '　書き込む処理
+        WritePrivateProfileString(ApName, KeyName, Param, Filename)
+        Exit Sub
+    End Sub
+
+    Public Sub フォルダ内の画像をランダムに表示1()
+
+        On Error GoTo L3
+
+        TimerWindowForm.PictureBox1.Image = Nothing
+        Form1.SetPictureLabel.Text = ""
+
+        ' The loading picture stays up until a real picture replaces it. If the chosen file does
+        ' not exist, it stays on screen.
+        TimerWindowForm.PictureBox1.ImageLocation = My.Application.Info.DirectoryPath & "\画像\読み込み中画像.png"
+
+        ' The count label's text is converted to Integer here. Text that is not numeric raises an
+        ' error and ends at the folder-not-found message.
+        Dim CountL As Integer = Form1.CountLabel1.Text
+        If CountL > 0 Then
+            TimerWindowForm.PictureBox2.Visible = True
+            Dim intRand As Integer
+            ' This redraws until the index differs from the last one stored in Form1.RandomN, so
+            ' the same picture is not shown twice in a row. With a single entry the index is
+            ' always 0 and no check is made.
+            While 1
+                intRand = New System.Random().Next(CountL)    '疑似乱数を生成する
+                If CountL > 1 Then
+                    If intRand = Form1.RandomN Then
+                        Continue While
+                    Else
+                        Form1.RandomN = intRand
+                    End If
+                End If
+                Exit While
+            End While
+
+            If File.Exists(Form1.ImgURLDataGridView1(0, intRand).Value) Then  '画像アドレスが存在するか確認
+                TimerWindowForm.PictureBox1.ImageLocation = Form1.ImgURLDataGridView1(0, intRand).Value
+                TimerWindowForm.TextLabel1.Text = ""
+                TimerWindowForm.TextLabel2.Text = ""
+                ' The per-picture settings file sits next to the picture with the same base name,
+                ' so C:\pics\cat.jpg uses C:\pics\cat.txt.
+                Dim KobetuTextfilepath As String = Path.GetDirectoryName(TimerWindowForm.PictureBox1.ImageLocation) & "\" & Path.GetFileNameWithoutExtension(TimerWindowForm.PictureBox1.ImageLocation) & ".txt"
+                If File.Exists(KobetuTextfilepath) Then  'ランダムに選ばれた画像が個別設定画像か確認
+                    Dim CTT1 As String = GetIni("テキスト", "Text1", "", KobetuTextfilepath)
+                    Dim CTT2 As String = GetIni("テキスト", "Text2", "", KobetuTextfilepath)
+                    TimerWindowForm.TextLabel1.Text = CTT1
+                    TimerWindowForm.TextLabel2.Text = CTT2
+                    Dim CTT3 As String = GetIni("テキストウィンドウ画像", "WindowPicture", "", KobetuTextfilepath)
+                    If CTT3 <> "" Then
+                        TimerWindowForm.PictureBox2.ImageLocation = CTT3
+                    End If
+
+                    Dim Sound1Path As String = GetIni("音声", "Sound1", "", KobetuTextfilepath)
+                    ' The label is set before the click, so it already holds this picture's Sound1
+                    ' value when the button's click handler runs.
+                    Form1.KobetuSoundLabel.Text = Sound1Path
+                    Form1.SoundPlayButton1.PerformClick()
+
+                    ' All three branches leave, and they differ only in the label value.
+                    ' "ErrorPic" is a marker that フォルダ内の画像をランダムに表示3 checks for.
+                    Form1.SetPictureLabel.Text = GetIni("セット画像", "SetPicture", "", KobetuTextfilepath)
+                    If Form1.SetPictureLabel.Text = "" Then
+                        Exit Sub
+                    ElseIf File.Exists(Form1.SetPictureLabel.Text) = False Then
+                        Form1.SetPictureLabel.Text = "ErrorPic"
+                        Exit Sub
+                    Else
+                        Exit Sub
+                    End If
+
+                Else 'ランダムに選ばれた画像が個別設定画像でない場合
+                    Dim CTT4 As String = GetIni("テキストウィンドウ", "TextWindow", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
+                    ' ON2 hides the caption window just like OFF. A missing or unknown value
+                    ' matches no case and leaves it visible, as set above.
+                    Select Case CTT4
+                        Case "ON1"
+                            TimerWindowForm.PictureBox2.Visible = True
+                            Dim CTT5 As String = GetIni("デフォルトテキスト", "DefaultText1", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
+                            Dim CTT6 As String = GetIni("デフォルトテキスト", "DefaultText2", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
+                            TimerWindowForm.TextLabel1.Text = CTT5
+                            TimerWindowForm.TextLabel2.Text = CTT6
+                        Case "OFF"
+                            TimerWindowForm.PictureBox2.Visible = False
+                        Case "ON2"
+                            TimerWindowForm.PictureBox2.Visible = False
+                    End Select
+
+                    ' No per-picture file exists on this branch, so this returns the empty default
+                    ' and replaces any sound path left from the previous picture.
+                    Dim Sound1Path As String = GetIni("音声", "Sound1", "", KobetuTextfilepath)
+                    Form1.KobetuSoundLabel.Text = Sound1Path
+                    Form1.SoundPlayButton1.PerformClick()
+
+                End If
+                '個別設定ファイル存在しない場合デフォルト設定で表示
+            End If
+        Else
+            Dim DefaultText1 As String = GetIni("デフォルトテキスト", "DefaultText1", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
+            Dim DefaultText2 As String = GetIni("デフォルトテキスト", "DefaultText2", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
+            TimerWindowForm.TextLabel1.Text = DefaultText1
+            TimerWindowForm.TextLabel2.Text = DefaultText2
+
+            TimerWindowForm.PictureBox1.ImageLocation = My.Application.Info.DirectoryPath & "\画像\デフォルト画像.jpg"
+
+            Form1.SoundPlayButton1.PerformClick()
+
+            TimerWindowForm.PictureBox1.Image = Nothing
+            GC.Collect()
+
+        End If
+        Exit Sub
+
+L3:
+        MsgBox("画像フォルダーが見つかりません。" & vbCrLf & "登録したフォルダーが存在しない可能性があります。")
+
+    End Sub
+
+
+    ''' <summary>
+    ''' This is the test-preview version. It shows no captions, picks the sound button from the
+    ''' radio buttons in SetteiForm, and ends silently on any error, because L0 is the last line.
+    ''' </summary>
+    Public Sub フォルダ内の画像をランダムに表示2()
+
+        On Error GoTo L0
+
+        TestForm.PictureBox1.Image = Nothing
+
+        TestForm.PictureBox1.ImageLocation = My.Application.Info.DirectoryPath & "\画像\読み込み中画像.png"
+
+        Dim CountL As Integer = Form1.CountLabel1.Text
+        If CountL > 0 Then
+
+            Dim intRand As Integer
+            While 1
+                intRand = New System.Random().Next(CountL)    '疑似乱数を生成する
+                If CountL > 1 Then
+                    If intRand = Form1.RandomN Then
+                        Continue While
+                    Else
+                        Form1.RandomN = intRand
+                    End If
+                End If
+                Exit While
+            End While
+
+            If File.Exists(Form1.ImgURLDataGridView1(0, intRand).Value) Then  '画像アドレスが存在するか確認
+                TestForm.PictureBox1.ImageLocation = Form1.ImgURLDataGridView1(0, intRand).Value
+
+                If SetteiForm.TestRadioButton1.Checked = True Then
+                    Form1.SoundPlayButton1.PerformClick()
+                ElseIf SetteiForm.TestRadioButton2.Checked = True Then
+                    Form1.SoundPlayButton2.PerformClick()
+                End If
+
+            End If
+        Else
+            TestForm.PictureBox1.ImageLocation = My.Application.Info.DirectoryPath & "\画像\デフォルト画像.jpg"
+
+            If SetteiForm.TestRadioButton1.Checked = True Then
+                Form1.SoundPlayButton1.PerformClick()
+            ElseIf SetteiForm.TestRadioButton2.Checked = True Then
+                Form1.SoundPlayButton2.PerformClick()
+            End If
+
+            TestForm.PictureBox1.Image = Nothing
+            GC.Collect()
+
+        End If
+L0:
+    End Sub
+
+    ''' <summary>
+    ''' Second stage. It uses the second list and reads Text3/Text4, Sound2 and
+    ''' DefaultText3/DefaultText4 instead of the first-stage keys.
+    ''' </summary>
+    Public Sub フォルダ内の画像をランダムに表示3()
+
+        On Error GoTo L4
+
+        TimerWindowForm.PictureBox1.Image = Nothing
+
+        TimerWindowForm.PictureBox1.ImageLocation = My.Application.Info.DirectoryPath & "\画像\読み込み中画像.png"
+
+        Dim CountL As Integer = Form1.CountLabel2.Text
+        If CountL > 0 Then
+            TimerWindowForm.PictureBox2.Visible = True
+            ' SetPictureLabel is filled by フォルダ内の画像をランダムに表示1 from the per-picture file. "ErrorPic"
+            ' means that file named a missing picture: the message is shown, then a random pick
+            ' follows. Any other non-empty value is shown directly, skipping the random pick.
+            If Form1.SetPictureLabel.Text = "ErrorPic" Then
+                MessageBox.Show(TimerWindowForm, "セット画像が見つかりませんでした。" & vbCrLf &
+                                vbCrLf &
+                                "セット画像に登録されている画像ファイルのアドレスが間違っている、" &
+                                "セット画像に登録されている画像ファイルが削除されている、" &
+                                "ファイル名が変更されている等の原因が考えられます。", "Breakfirst", MessageBoxButtons.OK, MessageBoxIcon.Error)
+
+            ElseIf Form1.SetPictureLabel.Text <> "" Then
+                TimerWindowForm.PictureBox1.ImageLocation = Form1.SetPictureLabel.Text
+                GoTo L0
+            End If
+
+            Dim intRand As Integer
+            While 1
+                intRand = New System.Random().Next(CountL)    '疑似乱数を生成する
+                If CountL > 1 Then
+                    If intRand = Form1.RandomN Then
+                        Continue While
+                    Else
+                        ' Unlike the other two pickers, this stores a number that is not an index
+                        ' of any list shorter than a million entries, so the next draw in
+                        ' フォルダ内の画像をランダムに表示1 excludes nothing.
+                        Form1.RandomN = 1000000
+                    End If
+                End If
+                Exit While
+            End While
+
+            ' Exiting here leaves the loading picture and the cleared captions on screen.
+            If File.Exists(Form1.ImgURLDataGridView2(0, intRand).Value) = False Then  '画像アドレスが存在するか確認
+                Exit Sub
+            End If
+            TimerWindowForm.PictureBox1.ImageLocation = Form1.ImgURLDataGridView2(0, intRand).Value
+L0:
+            TimerWindowForm.TextLabel1.Text = ""
+            TimerWindowForm.TextLabel2.Text = ""
+            Dim KobetuTextfilepath As String = Path.GetDirectoryName(TimerWindowForm.PictureBox1.ImageLocation) & "\" & Path.GetFileNameWithoutExtension(TimerWindowForm.PictureBox1.ImageLocation) & ".txt"
+            If File.Exists(KobetuTextfilepath) Then  'ランダムに選ばれた画像が個別設定画像か確認
+                Dim CTT1 As String = GetIni("テキスト", "Text3", "", KobetuTextfilepath)
+                Dim CTT2 As String = GetIni("テキスト", "Text4", "", KobetuTextfilepath)
+                TimerWindowForm.TextLabel1.Text = CTT1
+                TimerWindowForm.TextLabel2.Text = CTT2
+                Dim CTT3 As String = GetIni("テキストウィンドウ画像", "WindowPicture", "", KobetuTextfilepath)
+                If CTT3 <> "" Then
+                    TimerWindowForm.PictureBox2.ImageLocation = CTT3
+                End If
+
+                Dim Sound2Path As String = GetIni("音声", "Sound2", "", KobetuTextfilepath)
+                Form1.KobetuSoundLabel.Text = Sound2Path
+                Form1.SoundPlayButton2.PerformClick()
+
+            Else 'ランダムに選ばれた画像が個別設定画像でない場合
+                Dim CTT4 As String = GetIni("テキストウィンドウ", "TextWindow", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
+                Select Case CTT4
+                    Case "ON1"
+                        TimerWindowForm.PictureBox2.Visible = True
+                        Dim CTT5 As String = GetIni("デフォルトテキスト", "DefaultText3", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
+                        Dim CTT6 As String = GetIni("デフォルトテキスト", "DefaultText4", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
+                        TimerWindowForm.TextLabel1.Text = CTT5
+                        TimerWindowForm.TextLabel2.Text = CTT6
+                    Case "OFF"
+                        TimerWindowForm.PictureBox2.Visible = False
+                    Case "ON2"
+                        TimerWindowForm.PictureBox2.Visible = False
+                End Select
+
+                Dim Sound2Path As String = GetIni("音声", "Sound2", "", KobetuTextfilepath)
+                Form1.KobetuSoundLabel.Text = Sound2Path
+                Form1.SoundPlayButton2.PerformClick()
+            End If
+            '個別設定ファイル存在しない場合デフォルト設定で表示
+
+        Else
+            Dim DefaultText1 As String = GetIni("デフォルトテキスト", "DefaultText3", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
+            Dim DefaultText2 As String = GetIni("デフォルトテキスト", "DefaultText4", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
+            TimerWindowForm.TextLabel1.Text = DefaultText1
+            TimerWindowForm.TextLabel2.Text = DefaultText2
+
+            TimerWindowForm.PictureBox1.ImageLocation = My.Application.Info.DirectoryPath & "\画像\デフォルト画像.jpg"
+
+            Form1.SoundPlayButton2.PerformClick()
+
+            ' This clears any set picture recorded by the first stage, so it is not shown on a
+            ' later call.
+            Form1.SetPictureLabel.Text = ""
+        End If
+        Exit Sub
+L4:
+        MsgBox("画像フォルダーが見つかりません。" & vbCrLf & "登録したフォルダーが存在しない可能性があります。")
+
+    End Sub
+
+End Module
