@@ -144,14 +144,14 @@ Partial Public Class SetteiForm
         Dim lparam As Integer
 
 
-        hWnd = GetDesktopWindow()
-        wmsg = WM_SYSCOMMAND        ' メニューコマンドワークかな
-        wparam = SC_SCREENSAVE      ' スクリーンセーバー
+        hWnd = TimerWindowForm.GetDesktopWindow()
+        wmsg = TimerWindowForm.WM_SYSCOMMAND        ' メニューコマンドワークかな
+        wparam = TimerWindowForm.SC_SCREENSAVE      ' スクリーンセーバー
         lparam = 0
 
         ' Sends SC_SCREENSAVE as a system command to the desktop window. lparam is unused for this
         ' command.
-        SendMessage(hWnd, wmsg, wparam, lparam)
+        TimerWindowForm.SendMessage(hWnd, wmsg, wparam, lparam)
     End Sub
 
     Public Shared Sub Main()

@@ -2,17 +2,17 @@ Public Class TimerWindowForm
 
     Public Byou As Integer
 
-    Private Declare Function GetDesktopWindow Lib "user32" () As Integer
+    Friend Declare Function GetDesktopWindow Lib "user32" () As Integer
 
-    Private Declare Function SendMessage Lib "user32" Alias "SendMessageA" (
+    Friend Declare Function SendMessage Lib "user32" Alias "SendMessageA" (
         ByVal hWnd As Integer,
         ByVal wMsg As Integer,
         ByVal wParam As Integer,
         ByRef lParam As Integer) _
         As Integer
 
-    Private Const WM_SYSCOMMAND As Integer = &H112
-    Private Const SC_SCREENSAVE As Integer = &HF140
+    Friend Const WM_SYSCOMMAND As Integer = &H112
+    Friend Const SC_SCREENSAVE As Integer = &HF140
 
     Public DefaultWindowImg As String
 
