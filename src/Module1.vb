@@ -50,7 +50,7 @@ Module Module1
 
         ' The loading picture stays up until a real picture replaces it. If the chosen file does
         ' not exist, it stays on screen.
-        TimerWindowForm.PictureBox1.ImageLocation = My.Application.Info.DirectoryPath & "\画像\読み込み中画像.png"
+        画像を読み込む(TimerWindowForm.PictureBox1, My.Application.Info.DirectoryPath & "\画像\読み込み中画像.png")
 
         ' The count label's text is converted to Integer here. Text that is not numeric raises an
         ' error and ends at the folder-not-found message.
@@ -74,7 +74,7 @@ Module Module1
             End While
 
             If File.Exists(Form1.ImgURLDataGridView1(0, intRand).Value) Then  '画像アドレスが存在するか確認
-                TimerWindowForm.PictureBox1.ImageLocation = Form1.ImgURLDataGridView1(0, intRand).Value
+                画像を読み込む(TimerWindowForm.PictureBox1, Form1.ImgURLDataGridView1(0, intRand).Value)
                 TimerWindowForm.TextLabel1.Text = ""
                 TimerWindowForm.TextLabel2.Text = ""
                 ' The per-picture settings file sits next to the picture with the same base name,
@@ -87,7 +87,7 @@ Module Module1
                     TimerWindowForm.TextLabel2.Text = CTT2
                     Dim CTT3 As String = GetIni("テキストウィンドウ画像", "WindowPicture", "", KobetuTextfilepath)
                     If CTT3 <> "" Then
-                        TimerWindowForm.PictureBox2.ImageLocation = CTT3
+                        画像を読み込む(TimerWindowForm.PictureBox2, CTT3)
                     End If
 
                     Dim Sound1Path As String = GetIni("音声", "Sound1", "", KobetuTextfilepath)
@@ -140,7 +140,7 @@ Module Module1
             TimerWindowForm.TextLabel1.Text = DefaultText1
             TimerWindowForm.TextLabel2.Text = DefaultText2
 
-            TimerWindowForm.PictureBox1.ImageLocation = My.Application.Info.DirectoryPath & "\画像\デフォルト画像.jpg"
+            画像を読み込む(TimerWindowForm.PictureBox1, My.Application.Info.DirectoryPath & "\画像\デフォルト画像.jpg")
 
             Form1.SoundPlayButton1.PerformClick()
 
@@ -166,7 +166,7 @@ L3:
 
         TestForm.PictureBox1.Image = Nothing
 
-        TestForm.PictureBox1.ImageLocation = My.Application.Info.DirectoryPath & "\画像\読み込み中画像.png"
+        画像を読み込む(TestForm.PictureBox1, My.Application.Info.DirectoryPath & "\画像\読み込み中画像.png")
 
         Dim CountL As Integer = Form1.CountLabel1.Text
         If CountL > 0 Then
@@ -185,7 +185,7 @@ L3:
             End While
 
             If File.Exists(Form1.ImgURLDataGridView1(0, intRand).Value) Then  '画像アドレスが存在するか確認
-                TestForm.PictureBox1.ImageLocation = Form1.ImgURLDataGridView1(0, intRand).Value
+                画像を読み込む(TestForm.PictureBox1, Form1.ImgURLDataGridView1(0, intRand).Value)
 
                 If SetteiForm.TestRadioButton1.Checked = True Then
                     Form1.SoundPlayButton1.PerformClick()
@@ -195,7 +195,7 @@ L3:
 
             End If
         Else
-            TestForm.PictureBox1.ImageLocation = My.Application.Info.DirectoryPath & "\画像\デフォルト画像.jpg"
+            画像を読み込む(TestForm.PictureBox1, My.Application.Info.DirectoryPath & "\画像\デフォルト画像.jpg")
 
             If SetteiForm.TestRadioButton1.Checked = True Then
                 Form1.SoundPlayButton1.PerformClick()
@@ -220,7 +220,7 @@ L0:
 
         TimerWindowForm.PictureBox1.Image = Nothing
 
-        TimerWindowForm.PictureBox1.ImageLocation = My.Application.Info.DirectoryPath & "\画像\読み込み中画像.png"
+        画像を読み込む(TimerWindowForm.PictureBox1, My.Application.Info.DirectoryPath & "\画像\読み込み中画像.png")
 
         Dim CountL As Integer = Form1.CountLabel2.Text
         If CountL > 0 Then
@@ -236,7 +236,7 @@ L0:
                                 "ファイル名が変更されている等の原因が考えられます。", "Breakfirst", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             ElseIf Form1.SetPictureLabel.Text <> "" Then
-                TimerWindowForm.PictureBox1.ImageLocation = Form1.SetPictureLabel.Text
+                画像を読み込む(TimerWindowForm.PictureBox1, Form1.SetPictureLabel.Text)
                 GoTo L0
             End If
 
@@ -260,7 +260,7 @@ L0:
             If File.Exists(Form1.ImgURLDataGridView2(0, intRand).Value) = False Then  '画像アドレスが存在するか確認
                 Exit Sub
             End If
-            TimerWindowForm.PictureBox1.ImageLocation = Form1.ImgURLDataGridView2(0, intRand).Value
+            画像を読み込む(TimerWindowForm.PictureBox1, Form1.ImgURLDataGridView2(0, intRand).Value)
 L0:
             TimerWindowForm.TextLabel1.Text = ""
             TimerWindowForm.TextLabel2.Text = ""
@@ -272,7 +272,7 @@ L0:
                 TimerWindowForm.TextLabel2.Text = CTT2
                 Dim CTT3 As String = GetIni("テキストウィンドウ画像", "WindowPicture", "", KobetuTextfilepath)
                 If CTT3 <> "" Then
-                    TimerWindowForm.PictureBox2.ImageLocation = CTT3
+                    画像を読み込む(TimerWindowForm.PictureBox2, CTT3)
                 End If
 
                 Dim Sound2Path As String = GetIni("音声", "Sound2", "", KobetuTextfilepath)
@@ -306,7 +306,7 @@ L0:
             TimerWindowForm.TextLabel1.Text = DefaultText1
             TimerWindowForm.TextLabel2.Text = DefaultText2
 
-            TimerWindowForm.PictureBox1.ImageLocation = My.Application.Info.DirectoryPath & "\画像\デフォルト画像.jpg"
+            画像を読み込む(TimerWindowForm.PictureBox1, My.Application.Info.DirectoryPath & "\画像\デフォルト画像.jpg")
 
             Form1.SoundPlayButton2.PerformClick()
 
@@ -318,6 +318,36 @@ L0:
 L4:
         MsgBox("画像フォルダーが見つかりません。" & vbCrLf & "登録したフォルダーが存在しない可能性があります。")
 
+    End Sub
+
+    ' The picture boxes whose asynchronous load has not finished yet.
+    Private ReadOnly 読み込み中 As New List(Of PictureBox)
+
+    ''' <summary>
+    ''' Sets ImageLocation after the box's previous asynchronous load has finished: Mono's
+    ''' PictureBox throws when a new load starts while the one before it still runs.
+    ''' </summary>
+    Public Sub 画像を読み込む(ByVal box As PictureBox, ByVal location As String)
+        While 読み込み中.Contains(box)
+            Application.DoEvents()
+        End While
+        If String.IsNullOrEmpty(location) Then
+            box.ImageLocation = location
+            Exit Sub
+        End If
+        読み込み中.Add(box)
+        AddHandler box.LoadCompleted, AddressOf 読み込み完了
+        Try
+            box.ImageLocation = location
+        Catch
+            読み込み完了(box, Nothing)
+            Throw
+        End Try
+    End Sub
+
+    Private Sub 読み込み完了(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
+        RemoveHandler DirectCast(sender, PictureBox).LoadCompleted, AddressOf 読み込み完了
+        読み込み中.Remove(sender)
     End Sub
 
 End Module

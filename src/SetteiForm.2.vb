@@ -26,7 +26,7 @@ Partial Public Class SetteiForm
     Friend WithEvents BreakTextBox2 As System.Windows.Forms.TextBox
     Friend WithEvents BreakTextBox1 As System.Windows.Forms.TextBox
 
-    Private Sub SetteiForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SetteiForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Every numeric read runs before any control is filled, so an empty or non-numeric value
         ' that makes CInt or CDbl throw jumps to L7 with all controls still at their designer
         ' values. The timer has already been stopped and the form resized by then.
@@ -37,9 +37,8 @@ Partial Public Class SetteiForm
         If Form1.Timer1.Enabled Then
             Form1.Timer1.Stop()
         End If
-        ' The fixed size, fixed border and disabled maximize keep the control layout at the size
-        ' it was designed for.
-        Me.Size = New Size(859, 487)
+        ' The fixed border and disabled maximize keep the control layout at the size it was
+        ' designed for (the designer's client size, scaled with the font like the controls).
         Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
 

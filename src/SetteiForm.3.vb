@@ -10,7 +10,7 @@ Partial Public Class SetteiForm
     ''' under the application folder. No keeps the INI as it is. Cancel keeps the dialog open. A
     ''' failed check sets e.Cancel and returns, and entries written before that check stay written.
     ''' </summary>
-    Private Sub SetteiForm_Closing(sender As Object, e As CancelEventArgs)
+    Private Sub SetteiForm_Closing(sender As Object, e As CancelEventArgs) Handles MyBase.Closing
         ' Button2 makes No the default, so pressing Enter does not save.
         Dim dr As DialogResult = MessageBox.Show("設定値を保存しますか？", "設定の保存", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2)
 

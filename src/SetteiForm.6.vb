@@ -80,4 +80,18 @@ Partial Public Class SetteiForm
     Private Sub Button2_Click(sender As Object, e As System.EventArgs) Handles Button2.Click
         StartScreenSaver()
     End Sub
+
+    ''' <summary>
+    ''' Writes the per-picture settings template beside a picture the user picks, when it has none,
+    ''' and opens it, as the break window's right-click menu does for the picture on screen.
+    ''' </summary>
+    Private Sub KobetsuButton_Click(sender As Object, e As System.EventArgs) Handles KobetsuButton.Click
+        Dim ofd As New OpenFileDialog
+        ofd.Filter = "画像ファイル(*.jpg;*.png)|*.jpg;*.png"
+        ofd.Title = "個別設定テキストを作成する画像を選択してください"
+        ofd.RestoreDirectory = True
+        If ofd.ShowDialog() = DialogResult.OK Then
+            TimerWindowForm.個別設定テキストを開く(ofd.FileName)
+        End If
+    End Sub
 End Class

@@ -89,9 +89,9 @@ Public Class TestForm
 
         'テキストウィンドウ画像がある場合、反映
         If System.IO.File.Exists(GazouFile) Then
-            PictureBox2.ImageLocation = GazouFile
+            画像を読み込む(PictureBox2, GazouFile)
         Else
-            PictureBox2.ImageLocation = My.Application.Info.DirectoryPath + "\テキストウィンドウ画像\デフォルトテキストウィンドウ画像.png"
+            画像を読み込む(PictureBox2, My.Application.Info.DirectoryPath + "\テキストウィンドウ画像\デフォルトテキストウィンドウ画像.png")
         End If
 
         'デフォルト画像のみの場合、デフォルト画像を読み込み
@@ -115,7 +115,7 @@ Public Class TestForm
                     PictureBox2.Visible = False
             End Select
 
-            PictureBox1.ImageLocation = My.Application.Info.DirectoryPath + "\画像\デフォルト画像.jpg"
+            画像を読み込む(PictureBox1, My.Application.Info.DirectoryPath + "\画像\デフォルト画像.jpg")
 
             'テスト１かテスト２か
             If SetteiForm.TestRadioButton1.Checked Then

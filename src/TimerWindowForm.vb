@@ -99,9 +99,9 @@ Public Class TimerWindowForm
         Me.Label3.Left -= Me.Button1.Left
 
         If IO.File.Exists(DefaultWindowImg) Then
-            PictureBox2.ImageLocation = DefaultWindowImg
+            画像を読み込む(PictureBox2, DefaultWindowImg)
         Else
-            PictureBox2.ImageLocation = My.Application.Info.DirectoryPath & "\テキストウィンドウ画像\デフォルトテキストウィンドウ画像.png"
+            画像を読み込む(PictureBox2, My.Application.Info.DirectoryPath & "\テキストウィンドウ画像\デフォルトテキストウィンドウ画像.png")
         End If
 
         If DefaultGazou = "ON" Then
@@ -125,7 +125,7 @@ Public Class TimerWindowForm
                     PictureBox2.Visible = False
             End Select
 
-            PictureBox1.ImageLocation = My.Application.Info.DirectoryPath & "\画像\デフォルト画像.jpg"
+            画像を読み込む(PictureBox1, My.Application.Info.DirectoryPath & "\画像\デフォルト画像.jpg")
 
             Form1.SoundPlayButton1.PerformClick()
 
@@ -356,7 +356,7 @@ L0:
 
             Me.Timer1.Enabled = False
 
-            Me.PictureBox2.ImageLocation = Me.DefaultWindowImg
+            画像を読み込む(Me.PictureBox2, Me.DefaultWindowImg)
 
             If DefaultGazou = "OFF" Then
 
@@ -381,7 +381,7 @@ L0:
                         PictureBox2.Visible = False
                 End Select
 
-                PictureBox1.ImageLocation = My.Application.Info.DirectoryPath & "\画像\デフォルト画像.jpg"
+                画像を読み込む(PictureBox1, My.Application.Info.DirectoryPath & "\画像\デフォルト画像.jpg")
             End If
 
             Me.Button1.Enabled = True
@@ -439,10 +439,18 @@ L3:     Me.Close()
     End Sub
 
     Private Sub この画像の個別設定テキストを開くToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles この画像の個別設定テキストを開くToolStripMenuItem.Click
+        個別設定テキストを開く(PictureBox1.ImageLocation)
+    End Sub
+
+    ''' <summary>
+    ''' Opens the picture's per-picture settings file, writing the template first when there is none.
+    ''' The settings screen's 個別テキスト作成 button uses it for a picture the user picks.
+    ''' </summary>
+    Public Shared Sub 個別設定テキストを開く(ByVal picture As String)
 
         ' The per-picture settings file sits beside the image and shares its base name. Example:
         ' "\画像\デフォルト画像.jpg" becomes "\画像\デフォルト画像.txt".
-        Dim fullPath As String = System.IO.Path.GetDirectoryName(PictureBox1.ImageLocation) & "\" & System.IO.Path.GetFileNameWithoutExtension(PictureBox1.ImageLocation) & ".txt"
+        Dim fullPath As String = System.IO.Path.GetDirectoryName(picture) & "\" & System.IO.Path.GetFileNameWithoutExtension(picture) & ".txt"
 
         If IO.File.Exists(fullPath) Then
             System.Diagnostics.Process.Start(fullPath)
