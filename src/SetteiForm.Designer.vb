@@ -306,7 +306,6 @@ Partial Class SetteiForm
         Me.DefaultButton1.TabIndex = 18
         Me.DefaultButton1.Text = "デフォルト値"
         Me.DefaultButton1.UseVisualStyleBackColor = True
-        Me.DefaultButton1.Visible = False
         '
         'ResetButton1
         '

@@ -164,28 +164,46 @@ Friend Module Ui
         Return IO.File.ReadAllText(file)
     End Function
 
-    ''' <summary>Answers open message boxes (recording their text) and file and folder dialogs.</summary>
+    ''' <summary>Answers the open message boxes and dialogs.</summary>
     Private Sub Answer(sender As Object, e As EventArgs)
         For Each form As Form In Application.OpenForms.Cast(Of Form).ToList()
-            Dim type = form.GetType()
-            If type.Name = "MessageBoxForm" Then
-                Messages.Add(CStr(type.GetField("msgbox_text", Hidden).GetValue(form)))
-                Dim buttons = CType(type.GetField("msgbox_buttons", Hidden).GetValue(form), MessageBoxButtons)
-                Dim reply = If(buttons = MessageBoxButtons.OK, DialogResult.OK,
-                               If(Answers.Count > 0, Answers.Dequeue(), DialogResult.Cancel))
-                Dim handler = If(reply = DialogResult.OK, "Ok", reply.ToString()) & "Click"
-                type.GetMethod(handler, Hidden).Invoke(form, {Nothing, EventArgs.Empty})
-            ElseIf type.Name = "DialogForm" Then
-                Dim dialog = type.GetField("owner", Hidden).GetValue(form)
-                If TypeOf dialog Is FileDialog Then
-                    Dim box = CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(dialog), ComboBox)
-                    box.Text = Choice
-                    CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(dialog), Button).PerformClick()
-                    Continue For
-                End If
-                If TypeOf dialog Is FolderBrowserDialog Then CType(dialog, FolderBrowserDialog).SelectedPath = Choice
-                form.DialogResult = DialogResult.OK
-            End If
+            If Not form.Visible OrElse Answering.Contains(form) Then Continue For
+            ' Mono's file dialog deadlocks when it closes while it still makes its thumbnails.
+            If Not Seen.ContainsKey(form) Then Seen(form) = Date.Now
+            If form.GetType().Name = "DialogForm" AndAlso Date.Now < Seen(form).AddSeconds(1) Then Continue For
+            Answering.Add(form)
+            Try
+                AnswerForm(form)
+            Finally
+                Answering.Remove(form)
+            End Try
         Next
+    End Sub
+
+    ' The forms being answered now; a dialog may pump messages while it closes.
+    Private ReadOnly Answering As New HashSet(Of Form)
+    Private ReadOnly Seen As New Dictionary(Of Form, Date)
+
+    ''' <summary>Answers one message box (recording its text) or file, folder, font or colour dialog.</summary>
+    Private Sub AnswerForm(form As Form)
+        Dim type = form.GetType()
+        If type.Name = "MessageBoxForm" Then
+            Messages.Add(CStr(type.GetField("msgbox_text", Hidden).GetValue(form)))
+            Dim buttons = CType(type.GetField("msgbox_buttons", Hidden).GetValue(form), MessageBoxButtons)
+            Dim reply = If(buttons = MessageBoxButtons.OK, DialogResult.OK,
+                           If(Answers.Count > 0, Answers.Dequeue(), DialogResult.Cancel))
+            Dim handler = If(reply = DialogResult.OK, "Ok", reply.ToString()) & "Click"
+            type.GetMethod(handler, Hidden).Invoke(form, {Nothing, EventArgs.Empty})
+        ElseIf type.Name = "DialogForm" Then
+            Dim dialog = type.GetField("owner", Hidden).GetValue(form)
+            If TypeOf dialog Is FileDialog Then
+                Dim box = CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(dialog), ComboBox)
+                box.Text = Choice
+                CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(dialog), Button).PerformClick()
+                Return
+            End If
+            If TypeOf dialog Is FolderBrowserDialog Then CType(dialog, FolderBrowserDialog).SelectedPath = Choice
+            form.DialogResult = DialogResult.OK
+        End If
     End Sub
 End Module
