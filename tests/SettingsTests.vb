@@ -28,6 +28,7 @@ Public Class SettingsTests
                 Assert.True(settings.RadioButton2.Checked)
                 Assert.True(settings.CheckBox1.Checked)
                 Assert.Equal("休憩の時間です。", settings.TextBox1.Text)
+                Assert.All(settings.Controls.OfType(Of GroupBox), Sub(group) Assert.True(settings.ClientRectangle.Contains(group.Bounds), group.Text))
                 Assert.False(Forms.Form1.Timer1.Enabled)
                 settings.TimerJikan.Text = "0"
                 settings.TimerFun.Text = "7"
