@@ -29,7 +29,7 @@ Partial Public Class SetteiForm
     Private Sub SetteiForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Every numeric read runs before any control is filled, so an empty or non-numeric value
         ' that makes CInt or CDbl throw jumps to L7 with all controls still at their designer
-        ' values. The timer has already been stopped and the form resized by then.
+        ' values. The timer has already been stopped by then.
         On Error GoTo L7
 
         ' The reminder timer is paused so it cannot fire while settings are edited. This method

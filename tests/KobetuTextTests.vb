@@ -40,11 +40,8 @@ Public Class KobetuTextTests
         Dim pictures = Folder("kobetsu-button")
         Dim dog = Picture(pictures & "/dog.png")
         Config("ImgFolder1=" & pictures, "ImgFolder2=" & pictures)
-        Dim settings = Run(Function()
-                               Forms.Form1.Show()
-                               Forms.SetteiForm.Show()
-                               Return Forms.SetteiForm
-                           End Function)
+        Run(Sub() Forms.Form1.Show())
+        Dim settings = OpenSettings()
         Choice = dog
 
         Record.Exception(Sub() Run(Sub() settings.KobetsuButton.PerformClick()))

@@ -5,11 +5,8 @@ Public Class PickerTests
     Public Sub New()
         Reset()
         Config("ImgFolder1=" & Folder("pickers"), "ImgFolder2=" & Folder("pickers"))
-        settings = Run(Function()
-                           Forms.Form1.Show()
-                           Forms.SetteiForm.Show()
-                           Return Forms.SetteiForm
-                       End Function)
+        Run(Sub() Forms.Form1.Show())
+        settings = OpenSettings()
     End Sub
 
     <Fact>

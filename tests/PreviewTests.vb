@@ -5,11 +5,8 @@ Public Class PreviewTests
     Public Sub New()
         Reset()
         Config("ImgFolder1=" & Folder("preview"), "ImgFolder2=" & Folder("preview"))
-        settings = Run(Function()
-                           Forms.Form1.Show()
-                           Forms.SetteiForm.Show()
-                           Return Forms.SetteiForm
-                       End Function)
+        Run(Sub() Forms.Form1.Show())
+        settings = OpenSettings()
     End Sub
 
     Private Function ShowPreview() As Breakfirst.TestForm

@@ -6,13 +6,6 @@ Public Class SettingsTests
         Run(Sub() Forms.Form1.Show())
     End Sub
 
-    Private Function OpenSettings() As Breakfirst.SetteiForm
-        Return Run(Function()
-                       Forms.SetteiForm.Show()
-                       Return Forms.SetteiForm
-                   End Function)
-    End Function
-
     Private Sub CloseAnswering(settings As Breakfirst.SetteiForm, answer As DialogResult)
         Answers.Enqueue(answer)
         Run(Sub() settings.Close())

@@ -50,6 +50,14 @@ Friend Module Ui
         End Get
     End Property
 
+    ''' <summary>Shows the settings screen, as the tray menu does, and returns it.</summary>
+    Public Function OpenSettings() As Breakfirst.SetteiForm
+        Return Run(Function()
+                       Forms.SetteiForm.Show()
+                       Return Forms.SetteiForm
+                   End Function)
+    End Function
+
     ''' <summary>Runs the action on the forms' thread; an exception comes back to the test.</summary>
     Public Sub Run(action As Action)
         Start()
