@@ -145,16 +145,15 @@ static void find(const char *text, const char *section, const char *key, const c
 int GetPrivateProfileStringA(char *app, char *key, char *def, char *ret, int size, char *file)
 {
     char *text = file ? read_ini(file) : NULL;
-    const char *key_line = NULL, *value = def ? def : "", *value_end, *section_end;
+    const char *value = def ? def : "", *value_end = value + strlen(value);
+    const char *key_line, *v, *v_end, *section_end;
     int len;
     if (text && app && key) {
-        const char *v, *v_end;
         find(text, app, key, &key_line, &v, &v_end, &section_end);
-        if (key_line)
+        if (key_line) {
             value = v;
-        value_end = key_line ? v_end : value + strlen(value);
-    } else {
-        value_end = value + strlen(value);
+            value_end = v_end;
+        }
     }
     len = (int)(value_end - value);
     if (size <= 0) {
@@ -178,7 +177,7 @@ int GetPrivateProfileStringA(char *app, char *key, char *def, char *ret, int siz
 int WritePrivateProfileStringA(char *app, char *key, char *value, char *file)
 {
     char *text, *path, *out, *encoded;
-    const char *key_line, *v, *v_end, *section_end;
+    const char *key_line, *v, *v_end, *section_end, *val;
     size_t size;
     FILE *f;
     if (!app || !key || !file)
@@ -187,22 +186,22 @@ int WritePrivateProfileStringA(char *app, char *key, char *value, char *file)
     if (!text)
         text = strdup("");
     find(text, app, key, &key_line, &v, &v_end, &section_end);
-    size = strlen(text) + strlen(app) + strlen(key) + (value ? strlen(value) : 0) + 16;
+    val = value ? value : "";
+    size = strlen(text) + strlen(app) + strlen(key) + strlen(val) + 16;
     out = malloc(size);
     if (key_line) {
         /* the key's value is replaced, the rest of its line kept */
         const char *eq = strchr(key_line, '=');
-        const char *rest = v_end;
-        snprintf(out, size, "%.*s%s%s", (int)(eq + 1 - text), text, value ? value : "", rest);
+        snprintf(out, size, "%.*s%s%s", (int)(eq + 1 - text), text, val, v_end);
     } else if (section_end) {
         /* a missing key goes after the last line of its section */
-        snprintf(out, size, "%.*s\r\n%s=%s%s", (int)(section_end - text), text, key,
-                 value ? value : "", section_end);
+        snprintf(out, size, "%.*s\r\n%s=%s%s", (int)(section_end - text), text, key, val,
+                 section_end);
     } else {
         /* a missing section goes at the end of the file */
         size_t n = strlen(text);
         const char *sep = (n > 0 && text[n - 1] != '\n') ? "\r\n" : "";
-        snprintf(out, size, "%s%s[%s]\r\n%s=%s\r\n", text, sep, app, key, value ? value : "");
+        snprintf(out, size, "%s%s[%s]\r\n%s=%s\r\n", text, sep, app, key, val);
     }
     encoded = convert("CP932", "UTF-8", out, strlen(out));
     path = unix_path(file);
