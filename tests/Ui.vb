@@ -89,12 +89,9 @@ Friend Module Ui
         Return False
     End Function
 
-    ''' <summary>Disposes every form and default instance, and clears what the last test left.</summary>
+    ''' <summary>Disposes the program's default form instances, and clears what the last test left.</summary>
     Public Sub Reset()
         Run(Sub()
-                For Each form As Form In Application.OpenForms.Cast(Of Form).ToList()
-                    If form IsNot Pump.FindForm() Then form.Dispose()
-                Next
                 Forms.Form1 = Nothing
                 Forms.SetteiForm = Nothing
                 Forms.TestForm = Nothing
