@@ -350,4 +350,16 @@ L4:
         読み込み中.Remove(sender)
     End Sub
 
+    ''' <summary>
+    ''' Opens a file in the program the system gives its type. Mono's Process.Start cannot open a
+    ''' document, so off Windows xdg-open opens it, with / as the separator.
+    ''' </summary>
+    Public Sub ファイルを開く(ByVal fullPath As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & fullPath.Replace("\", "/") & """")
+        Else
+            Process.Start(fullPath)
+        End If
+    End Sub
+
 End Module

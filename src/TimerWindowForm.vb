@@ -453,7 +453,7 @@ L3:     Me.Close()
         Dim fullPath As String = System.IO.Path.GetDirectoryName(picture) & "\" & System.IO.Path.GetFileNameWithoutExtension(picture) & ".txt"
 
         If IO.File.Exists(fullPath) Then
-            System.Diagnostics.Process.Start(fullPath)
+            ファイルを開く(fullPath)
         Else
             ' Shift_JIS matches what the ANSI (A) profile functions read on a Japanese-locale
             ' system.
@@ -463,7 +463,7 @@ L3:     Me.Close()
             Dim sw As New System.IO.StreamWriter(fullPath, True, enc)
             sw.WriteLine("[テキスト]" & vbCrLf & "Text1=" & vbCrLf & "Text2=" & vbCrLf & "Text3=" & vbCrLf & "Text4=" & vbCrLf & vbCrLf & "[テキストウィンドウ画像]" & vbCrLf & "WindowPicture=" & vbCrLf & vbCrLf & "[セット画像]" & vbCrLf & "SetPicture=" & vbCrLf & vbCrLf & "[音声]" & vbCrLf & "Sound1=" & vbCrLf & "Sound2=")
             sw.Close()
-            System.Diagnostics.Process.Start(fullPath)
+            ファイルを開く(fullPath)
         End If
 
         fullPath = Nothing

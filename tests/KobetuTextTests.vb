@@ -23,8 +23,7 @@ Public Class KobetuTextTests
                              Return Forms.TimerWindowForm
                          End Function)
 
-        ' Mono's Process.Start cannot open a document, so opening the written file fails here.
-        Record.Exception(Sub() Run(Sub() window.この画像の個別設定テキストを開くToolStripMenuItem.PerformClick()))
+        Run(Sub() window.この画像の個別設定テキストを開くToolStripMenuItem.PerformClick())
 
         Assert.Equal(Template, ShiftJis(start & "/cat.txt"))
         Assert.Equal(Text.Encoding.GetEncoding("Shift_JIS").GetBytes(Template), File.ReadAllBytes(start & "/cat.txt"))
@@ -44,11 +43,11 @@ Public Class KobetuTextTests
         Dim settings = OpenSettings()
         Choice = dog
 
-        Record.Exception(Sub() Run(Sub() settings.KobetsuButton.PerformClick()))
+        Run(Sub() settings.KobetsuButton.PerformClick())
         Assert.Equal(Template, ShiftJis(pictures & "/dog.txt"))
 
         Kobetu(dog, "[テキスト]", "Text1=犬")
-        Record.Exception(Sub() Run(Sub() settings.KobetsuButton.PerformClick()))
+        Run(Sub() settings.KobetsuButton.PerformClick())
         Assert.Equal("[テキスト]" & Environment.NewLine & "Text1=犬" & Environment.NewLine, ShiftJis(pictures & "/dog.txt"))
     End Sub
 End Class
