@@ -258,6 +258,8 @@ err:
     End Sub
 
     Private Sub 終了ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 終了ToolStripMenuItem.Click
+        ' Mono does not add NotifyIcon1 to components; left to its finalizer, it hangs the exit.
+        NotifyIcon1.Dispose()
         Me.Close()
         Me.Dispose()
     End Sub
