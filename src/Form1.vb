@@ -174,8 +174,8 @@ Public Class Form1
                 JikaiLabel.Text = Microsoft.VisualBasic.Strings.Right(Date.Now.AddSeconds(Interval), 8)
                 IntervalLabel.Text = Interval
 
-                Dim imgs1() As String = System.IO.Directory.GetFiles(Folder1, "*.jpg", System.IO.SearchOption.AllDirectories)
-                Dim imgs01() As String = System.IO.Directory.GetFiles(Folder1, "*.png", System.IO.SearchOption.AllDirectories)
+                Dim imgs1() As String = 画像ファイル一覧(Folder1, "*.jpg")
+                Dim imgs01() As String = 画像ファイル一覧(Folder1, "*.png")
 
                 Dim ac1 As Integer = imgs1.Length
                 ' Grows the jpg list and puts the png names after it: with 3 jpg and 2 png files
@@ -184,8 +184,8 @@ Public Class Form1
                 ReDim Preserve imgs1(ac1 + imgs01.Length - 1)
                 imgs01.CopyTo(imgs1, ac1)
 
-                Dim imgs2() As String = System.IO.Directory.GetFiles(Folder2, "*.jpg", System.IO.SearchOption.AllDirectories)
-                Dim imgs02() As String = System.IO.Directory.GetFiles(Folder2, "*.png", System.IO.SearchOption.AllDirectories)
+                Dim imgs2() As String = 画像ファイル一覧(Folder2, "*.jpg")
+                Dim imgs02() As String = 画像ファイル一覧(Folder2, "*.png")
 
                 Dim ac2 As Integer = imgs2.Length
                 ReDim Preserve imgs2(ac2 + imgs02.Length - 1)

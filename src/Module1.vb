@@ -351,6 +351,21 @@ L4:
     End Sub
 
     ''' <summary>
+    ''' The files of the folder and its subfolders that match the pattern. A subfolder that cannot be
+    ''' read is left out, where Directory.GetFiles with AllDirectories would fail the whole search.
+    ''' </summary>
+    Public Function 画像ファイル一覧(ByVal folder As String, ByVal pattern As String) As String()
+        Dim files As New List(Of String)(Directory.GetFiles(folder, pattern))
+        For Each subfolder As String In Directory.GetDirectories(folder)
+            Try
+                files.AddRange(画像ファイル一覧(subfolder, pattern))
+            Catch ex As UnauthorizedAccessException
+            End Try
+        Next
+        Return files.ToArray()
+    End Function
+
+    ''' <summary>
     ''' Opens a file in the program the system gives its type. Mono's Process.Start cannot open a
     ''' document, so off Windows xdg-open opens it, with / as the separator.
     ''' </summary>

@@ -285,8 +285,8 @@ Partial Public Class SetteiForm
             Dim fileListB() As String
             rd = GetIni("休憩開始画像フォルダ設定", "ImgFolder1", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
             ' .jpg files come first and .png files after, both including subfolders.
-            fileListA = System.IO.Directory.GetFiles(rd, "*.jpg", System.IO.SearchOption.AllDirectories)
-            fileListB = System.IO.Directory.GetFiles(rd, "*.png", System.IO.SearchOption.AllDirectories)
+            fileListA = 画像ファイル一覧(rd, "*.jpg")
+            fileListB = 画像ファイル一覧(rd, "*.png")
             Dim sizeA As Integer = fileListA.Length
             ' Grows the .jpg array so the .png names are appended after it. If both are empty, the
             ' upper bound is -1, which gives an empty array.
@@ -336,8 +336,8 @@ Partial Public Class SetteiForm
             Dim fileListA() As String
             Dim fileListB() As String
             rd = GetIni("休憩終了画像フォルダ設定", "ImgFolder2", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
-            fileListA = System.IO.Directory.GetFiles(rd, "*.jpg", System.IO.SearchOption.AllDirectories)
-            fileListB = System.IO.Directory.GetFiles(rd, "*.png", System.IO.SearchOption.AllDirectories)
+            fileListA = 画像ファイル一覧(rd, "*.jpg")
+            fileListB = 画像ファイル一覧(rd, "*.png")
             Dim sizeA As Integer = fileListA.Length
             ReDim Preserve fileListA(sizeA + fileListB.Length - 1)
             fileListB.CopyTo(fileListA, sizeA)
