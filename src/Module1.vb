@@ -351,6 +351,15 @@ L4:
     End Sub
 
     ''' <summary>
+    ''' Whether the text is one or more digits, the integers that the settings fields take. With
+    ''' decimals, one decimal point may stand among them, as in the minutes of debug mode.
+    ''' </summary>
+    Public Function 数字か(ByVal text As String, Optional ByVal decimals As Boolean = False) As Boolean
+        If decimals AndAlso text.IndexOf(".") = text.LastIndexOf(".") Then text = text.Replace(".", "")
+        Return text <> "" AndAlso Array.TrueForAll(text.ToCharArray(), AddressOf Char.IsDigit)
+    End Function
+
+    ''' <summary>
     ''' The files of the folder and its subfolders that match the pattern. A subfolder that cannot be
     ''' read is left out, where Directory.GetFiles with AllDirectories would fail the whole search.
     ''' </summary>

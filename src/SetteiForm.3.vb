@@ -30,14 +30,14 @@ Partial Public Class SetteiForm
             ' as "-5".
             If 0 <= WindowX.Text.IndexOf("-") Then
                 WindowX.Text = WindowX.Text.Replace("-", "")
-                If Char.IsNumber(WindowX.Text) = True Then
+                If 数字か(WindowX.Text) = True Then
                     WindowX.Text = "-" + WindowX.Text
                 Else
                     MsgBox("各設定値には整数を入力して下さい。1")
                     e.Cancel = True
                     Exit Sub
                 End If
-            ElseIf Char.IsNumber(WindowX.Text) = False Then
+            ElseIf 数字か(WindowX.Text) = False Then
                 MsgBox("各設定値には整数を入力して下さい。2")
                 e.Cancel = True
                 Exit Sub
@@ -45,14 +45,14 @@ Partial Public Class SetteiForm
 
             If 0 <= WindowY.Text.IndexOf("-") Then
                 WindowY.Text = WindowY.Text.Replace("-", "")
-                If Char.IsNumber(WindowY.Text) = True Then
+                If 数字か(WindowY.Text) = True Then
                     WindowY.Text = "-" + WindowY.Text
                 Else
                     MsgBox("各設定値には整数を入力して下さい。1")
                     e.Cancel = True
                     Exit Sub
                 End If
-            ElseIf Char.IsNumber(WindowY.Text) = False Then
+            ElseIf 数字か(WindowY.Text) = False Then
                 MsgBox("各設定値には整数を入力して下さい。2")
                 e.Cancel = True
                 Exit Sub
@@ -60,14 +60,14 @@ Partial Public Class SetteiForm
 
             If 0 <= WindowXHosei.Text.IndexOf("-") Then
                 WindowXHosei.Text = WindowXHosei.Text.Replace("-", "")
-                If Char.IsNumber(WindowXHosei.Text) = True Then
+                If 数字か(WindowXHosei.Text) = True Then
                     WindowXHosei.Text = "-" + WindowXHosei.Text
                 Else
                     MsgBox("各設定値には整数を入力して下さい。1")
                     e.Cancel = True
                     Exit Sub
                 End If
-            ElseIf Char.IsNumber(WindowXHosei.Text) = False Then
+            ElseIf 数字か(WindowXHosei.Text) = False Then
                 MsgBox("各設定値には整数を入力して下さい。2")
                 e.Cancel = True
                 Exit Sub
@@ -75,14 +75,14 @@ Partial Public Class SetteiForm
 
             If 0 <= WindowYHosei.Text.IndexOf("-") Then
                 WindowYHosei.Text = WindowYHosei.Text.Replace("-", "")
-                If Char.IsNumber(WindowYHosei.Text) = True Then
+                If 数字か(WindowYHosei.Text) = True Then
                     WindowYHosei.Text = "-" + WindowYHosei.Text
                 Else
                     MsgBox("各設定値には整数を入力して下さい。1")
                     e.Cancel = True
                     Exit Sub
                 End If
-            ElseIf Char.IsNumber(WindowYHosei.Text) = False Then
+            ElseIf 数字か(WindowYHosei.Text) = False Then
                 MsgBox("各設定値には整数を入力して下さい。2")
                 e.Cancel = True
                 Exit Sub
@@ -90,7 +90,7 @@ Partial Public Class SetteiForm
 
             ' Width is written here, before height and the timers are checked. A later failure
             ' leaves the new width in the INI.
-            If Char.IsNumber(WindowW.Text) = True Then
+            If 数字か(WindowW.Text) = True Then
                 ' The text is compared as a number, so the minimum is 319. A smaller value is
                 ' replaced with 319 and the dialog stays open for the user to confirm.
                 If WindowW.Text < 319 Then
@@ -107,7 +107,7 @@ Partial Public Class SetteiForm
                 Exit Sub
             End If
 
-            If Char.IsNumber(WindowH.Text) = True Then
+            If 数字か(WindowH.Text) = True Then
                 ' The minimum height is 165, handled the same way as the width.
                 If WindowH.Text < 165 Then
                     MsgBox("ウィンドウ高さは165より小さく設定出来ません。")
@@ -123,7 +123,7 @@ Partial Public Class SetteiForm
                 Exit Sub
             End If
 
-            If Char.IsNumber(TimerJikan.Text) = True Then
+            If 数字か(TimerJikan.Text) = True Then
                 PutIni("ウィンドウ表示タイマー_時", "IntervalH", TimerJikan.Text, My.Application.Info.DirectoryPath & "\設定\Config.ini")
             Else
                 MsgBox("各設定値には整数を入力して下さい。")
@@ -131,10 +131,10 @@ Partial Public Class SetteiForm
                 Exit Sub
             End If
 
-            If Char.IsNumber(TimerFun.Text) = True Then
+            If 数字か(TimerFun.Text, DebugCheckBox.Checked) = True Then
                 ' The debug checkbox skips the minimum interval check, so intervals under 5
-                ' minutes can be saved.
-                If DebugCheckBox.Checked = False Then
+                ' minutes can be saved. An interval of 0, which the timer cannot take, still gets it.
+                If DebugCheckBox.Checked = False Or TimerJikan.Text = 0 And TimerFun.Text = 0 Then
                     ' The 5-minute floor applies only when hours are 0. One hour and 0 minutes
                     ' passes.
                     If (TimerJikan.Text = 0 And TimerFun.Text < 5) Then
@@ -165,7 +165,7 @@ Partial Public Class SetteiForm
                 Exit Sub
             End If
 
-            If Char.IsNumber(KyuukeiJikan.Text) = True Then
+            If 数字か(KyuukeiJikan.Text) = True Then
                 PutIni("休憩タイマー_時", "TimerH", KyuukeiJikan.Text, My.Application.Info.DirectoryPath & "\設定\Config.ini")
             Else
                 MsgBox("各設定値には整数を入力して下さい。")
@@ -173,7 +173,7 @@ Partial Public Class SetteiForm
                 Exit Sub
             End If
 
-            If Char.IsNumber(KyuukeiFun.Text) = True Then
+            If 数字か(KyuukeiFun.Text, DebugCheckBox.Checked) = True Then
                 If DebugCheckBox.Checked = False Then
                     ' With 0 hours, the break must be at least 1 minute unless debug is checked.
                     If (KyuukeiJikan.Text = 0 And KyuukeiFun.Text < 1) Then
@@ -304,9 +304,9 @@ Partial Public Class SetteiForm
             If VolTextBox.Text = "" Then
                 VolTextBox.Text = "50"
             End If
-            ' Volume must be 0 to 100. An out-of-range value is reset to 100 and the dialog stays
-            ' open, after all earlier entries have been written.
-            If VolTextBox.Text < 0 Or 100 < VolTextBox.Text Then
+            ' Volume must be a number from 0 to 100. Any other value is reset to 100 and the dialog
+            ' stays open, after all earlier entries have been written.
+            If Not 数字か(VolTextBox.Text) OrElse (VolTextBox.Text < 0 Or 100 < VolTextBox.Text) Then
                 MsgBox("音量には0～100の数値を入力して下さい。")
                 e.Cancel = True
                 VolTextBox.Text = "100"
@@ -316,7 +316,7 @@ Partial Public Class SetteiForm
             Form1.VolLabel.Text = VolTextBox.Text
 
             TestForm.Close() : TestForm.Dispose()
-            TimerWindowForm.Close() : TestForm.Dispose()
+            TimerWindowForm.Close() : TimerWindowForm.Dispose()
 
         ElseIf dr = Windows.Forms.DialogResult.No Then
             ' Without saving, the main window label still gets the same single " 頃" suffix.

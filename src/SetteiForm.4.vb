@@ -16,14 +16,14 @@ Partial Public Class SetteiForm
             ' Every minus sign is removed and one is put back in front, so "5-" is stored as "-5".
             ' Only the four position fields accept negative values.
             WindowX.Text = WindowX.Text.Replace("-", "")
-            If (Char.IsNumber(WindowX.Text)) Then
+            If (数字か(WindowX.Text)) Then
                 WindowX.Text = "-" & WindowX.Text
             Else
                 MsgBox("各設定値には整数を入力して下さい。1")
                 Exit Sub
             End If
         Else
-            If Not (Char.IsNumber(WindowX.Text)) Then
+            If Not (数字か(WindowX.Text)) Then
                 MsgBox("各設定値には整数を入力して下さい。2")
                 Exit Sub
             End If
@@ -31,14 +31,14 @@ Partial Public Class SetteiForm
 
         If (0 <= WindowY.Text.IndexOf("-")) Then
             WindowY.Text = WindowY.Text.Replace("-", "")
-            If (Char.IsNumber(WindowY.Text)) Then
+            If (数字か(WindowY.Text)) Then
                 WindowY.Text = "-" & WindowY.Text
             Else
                 MsgBox("各設定値には整数を入力して下さい。1")
                 Exit Sub
             End If
         Else
-            If Not (Char.IsNumber(WindowY.Text)) Then
+            If Not (数字か(WindowY.Text)) Then
                 MsgBox("各設定値には整数を入力して下さい。2")
                 Exit Sub
             End If
@@ -46,14 +46,14 @@ Partial Public Class SetteiForm
 
         If (0 <= WindowXHosei.Text.IndexOf("-")) Then
             WindowXHosei.Text = WindowXHosei.Text.Replace("-", "")
-            If (Char.IsNumber(WindowXHosei.Text)) Then
+            If (数字か(WindowXHosei.Text)) Then
                 WindowXHosei.Text = "-" & WindowXHosei.Text
             Else
                 MsgBox("各設定値には整数を入力して下さい。1")
                 Exit Sub
             End If
         Else
-            If Not (Char.IsNumber(WindowXHosei.Text)) Then
+            If Not (数字か(WindowXHosei.Text)) Then
                 MsgBox("各設定値には整数を入力して下さい。2")
                 Exit Sub
             End If
@@ -61,14 +61,14 @@ Partial Public Class SetteiForm
 
         If (0 <= WindowYHosei.Text.IndexOf("-")) Then
             WindowYHosei.Text = WindowYHosei.Text.Replace("-", "")
-            If (Char.IsNumber(WindowYHosei.Text)) Then
+            If (数字か(WindowYHosei.Text)) Then
                 WindowYHosei.Text = "-" & WindowYHosei.Text
             Else
                 MsgBox("各設定値には整数を入力して下さい。1")
                 Exit Sub
             End If
         Else
-            If Not (Char.IsNumber(WindowYHosei.Text)) Then
+            If Not (数字か(WindowYHosei.Text)) Then
                 MsgBox("各設定値には整数を入力して下さい。2")
                 Exit Sub
             End If
@@ -76,7 +76,7 @@ Partial Public Class SetteiForm
 
         ' Width and height below the minimum are raised to 319 and 165 with a message, and the
         ' check goes on without exiting.
-        If (Char.IsNumber(WindowW.Text)) Then
+        If (数字か(WindowW.Text)) Then
             If (CDec(WindowW.Text) < 319) Then
                 MsgBox("ウィンドウ幅は319より小さく設定出来ません。")
                 WindowW.Text = "319"
@@ -86,7 +86,7 @@ Partial Public Class SetteiForm
             Exit Sub
         End If
 
-        If (Char.IsNumber(WindowH.Text)) Then
+        If (数字か(WindowH.Text)) Then
             If (CDec(WindowH.Text) < 165) Then
                 MsgBox("ウィンドウ高さは165より小さく設定出来ません。")
                 WindowH.Text = "165"
@@ -96,11 +96,11 @@ Partial Public Class SetteiForm
             Exit Sub
         End If
 
-        If Not (Char.IsNumber(TimerJikan.Text)) Then
+        If Not (数字か(TimerJikan.Text)) Then
             MsgBox("各設定値には整数を入力して下さい。")
             Exit Sub
         Else
-            If (Char.IsNumber(TimerFun.Text)) Then
+            If (数字か(TimerFun.Text, DebugCheckBox.Checked)) Then
                 ' The 5-minute minimum applies only when the hour field is 0 and debug mode is
                 ' off. With debug checked, shorter intervals pass for testing.
                 If (Not (DebugCheckBox.Checked) AndAlso (CDec(TimerJikan.Text) = CDec(0) And CDec(TimerFun.Text) < CDec(5))) Then
@@ -122,11 +122,11 @@ Partial Public Class SetteiForm
             Exit Sub
         End If
 
-        If Not (Char.IsNumber(KyuukeiJikan.Text)) Then
+        If Not (数字か(KyuukeiJikan.Text)) Then
             MsgBox("各設定値には整数を入力して下さい。")
             Exit Sub
         Else
-            If (Char.IsNumber(KyuukeiFun.Text)) Then
+            If (数字か(KyuukeiFun.Text, DebugCheckBox.Checked)) Then
                 ' Same rule as the work timer, with a 1-minute minimum break when the hour field
                 ' is 0 and debug mode is off.
                 If (Not (DebugCheckBox.Checked) AndAlso (CDec(KyuukeiJikan.Text) = CDec(0) And CDec(KyuukeiFun.Text) < CDec(1))) Then

@@ -59,6 +59,20 @@ Public Class PreviewTests
     End Sub
 
     <Fact>
+    Public Sub ALetterAfterTheFirstDigitShowsTheIntegerMessageAndNoPreview()
+        Run(Sub() settings.WindowW.Text = "4oo")
+        Run(Sub() settings.TestButton.PerformClick())
+        Run(Sub()
+                settings.WindowW.Text = "400"
+                settings.TimerFun.Text = "3o"
+                settings.TestButton.PerformClick()
+            End Sub)
+
+        Assert.Equal({"各設定値には整数を入力して下さい。", "各設定値には整数を入力して下さい。"}, Messages)
+        Assert.Equal("テスト表示", Run(Function() settings.TestButton.Text))
+    End Sub
+
+    <Fact>
     Public Sub TheAdjustmentsStopAtTheEdgesWithTheirMessages()
         Dim preview = ShowPreview()
 

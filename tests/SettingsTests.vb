@@ -62,6 +62,10 @@ Public Class SettingsTests
     <InlineData("VolTextBox", "101", "音量には0～100の数値を入力して下さい。", "100")>
     <InlineData("WindowX", "x", "各設定値には整数を入力して下さい。2", "x")>
     <InlineData("WindowY", "-x", "各設定値には整数を入力して下さい。1", "x")>
+    <InlineData("WindowW", "3a", "各設定値には整数を入力して下さい。", "3a")>
+    <InlineData("TimerFun", "1.5", "各設定値には整数を入力して下さい。", "1.5")>
+    <InlineData("KyuukeiJikan", "1h", "各設定値には整数を入力して下さい。", "1h")>
+    <InlineData("VolTextBox", "5a", "音量には0～100の数値を入力して下さい。", "100")>
     Public Sub AValueOutsideItsRuleShowsItsMessageAndKeepsTheScreenOpen(field As String, value As String, message As String, after As String)
         Dim settings = OpenSettings()
         Dim box = Run(Function() settings.Controls.Find(field, True).Single())
@@ -83,7 +87,7 @@ Public Class SettingsTests
         Run(Sub()
                 Raise(settings.DebugLabel, "OnClick", EventArgs.Empty)
                 settings.TimerJikan.Text = "0"
-                settings.TimerFun.Text = "1"
+                settings.TimerFun.Text = "0.5"
                 settings.KyuukeiFun.Text = "0"
                 settings.WindowX.Text = "5-"
                 settings.WindowYHosei.Text = "--3"
@@ -92,10 +96,26 @@ Public Class SettingsTests
         CloseAnswering(settings, DialogResult.Yes)
 
         Assert.Equal({"デバッグモードに変更しました。", "設定値を保存しますか？"}, Messages)
-        Assert.Equal("60", Ini("ウィンドウ表示タイマー_秒", "IntervalS"))
+        Assert.Equal("30", Ini("ウィンドウ表示タイマー_秒", "IntervalS"))
         Assert.Equal("0", Ini("休憩タイマー_秒", "TimerS"))
         Assert.Equal("-5", Ini("X座標", "X"))
         Assert.Equal("-3", Ini("Y補正", "YH"))
+    End Sub
+
+    <Fact>
+    Public Sub DebugModeStillRefusesAZeroInterval()
+        Dim settings = OpenSettings()
+        Run(Sub()
+                Raise(settings.DebugLabel, "OnClick", EventArgs.Empty)
+                settings.TimerJikan.Text = "0"
+                settings.TimerFun.Text = "0"
+            End Sub)
+
+        CloseAnswering(settings, DialogResult.Yes)
+
+        Assert.Equal("タイマー設定は5分より短く設定出来ません。", Messages.Last())
+        Assert.Equal("5", Run(Function() settings.TimerFun.Text))
+        Assert.Equal("3600", Ini("ウィンドウ表示タイマー_秒", "IntervalS"))
     End Sub
 
     <Fact>
