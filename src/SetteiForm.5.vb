@@ -130,7 +130,7 @@ Partial Public Class SetteiForm
         ofd.CheckPathExists = True
 
         '[ダイアログボックス]を表示する
-        ofd.ShowDialog()
+        If ofd.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         PutIni("テキストウィンドウ画像", "WindowImg", ofd.FileName, My.Application.Info.DirectoryPath & "\設定\Config.ini")
 
@@ -214,7 +214,7 @@ Partial Public Class SetteiForm
         ofd.CheckPathExists = True
 
         '[ダイアログボックス]を表示する
-        ofd.ShowDialog()
+        If ofd.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         PutIni("休憩開始時音声ファイル", "SoundFile1", ofd.FileName, My.Application.Info.DirectoryPath & "\設定\Config.ini")
         ' The same path goes to Config.ini and to Form1's label, so both show the same file.
@@ -244,7 +244,7 @@ Partial Public Class SetteiForm
         ofd.CheckPathExists = True
 
         '[ダイアログボックス]を表示する
-        ofd.ShowDialog()
+        If ofd.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         PutIni("再開時音声ファイル", "SoundFile2", ofd.FileName, My.Application.Info.DirectoryPath & "\設定\Config.ini")
         Form1.SoundFileLabel2.Text = ofd.FileName
@@ -312,6 +312,8 @@ Partial Public Class SetteiForm
             TestForm.PictureBox2.Height = TestForm.PictureBox2.Height - Zougen01.Text
             If TestForm.PictureBox2.Top > TestForm.PictureBox1.Height Then
                 MsgBox("これ以上テキストウィンドウを小さくすることは出来ません。")
+                ' Gives the overshoot back to the height, so the bottom edge stays put.
+                TestForm.PictureBox2.Height = TestForm.PictureBox2.Height + (TestForm.PictureBox2.Top - TestForm.PictureBox1.Height)
                 TestForm.PictureBox2.Top = TestForm.PictureBox1.Height
             End If
         Else

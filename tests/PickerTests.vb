@@ -35,14 +35,17 @@ Public Class PickerTests
     <InlineData("ImgButton3", "テキストウィンドウ画像", "WindowImg", "w.png")>
     <InlineData("KaisiOnseiButton", "休憩開始時音声ファイル", "SoundFile1", "s1.mp3")>
     <InlineData("SaikaiOnseiButton", "再開時音声ファイル", "SoundFile2", "s2.mp3")>
-    Public Sub TheFilePickersSaveTheChosenFile(button As String, section As String, key As String, name As String)
-        Choice = Path.Combine(Folder("files"), name)
-        File.WriteAllText(Choice, "")
+    Public Sub TheFilePickersSaveTheChosenFileAndCancelKeepsIt(button As String, section As String, key As String, name As String)
+        Dim chosen = Path.Combine(Folder("files"), name)
+        File.WriteAllText(chosen, "")
+        Choice = chosen
 
         Run(Sub() CType(settings.Controls.Find(button, True).Single(), Button).PerformClick())
+        Choice = Nothing
+        Run(Sub() CType(settings.Controls.Find(button, True).Single(), Button).PerformClick())
 
-        Assert.Equal(Choice, Ini(section, key))
-        If key = "SoundFile1" Then Assert.Equal(Choice, Run(Function() Forms.Form1.SoundFileLabel1.Text))
+        Assert.Equal(chosen, Ini(section, key))
+        If key = "SoundFile1" Then Assert.Equal(chosen, Run(Function() Forms.Form1.SoundFileLabel1.Text))
     End Sub
 
     <Fact>

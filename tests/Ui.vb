@@ -11,7 +11,7 @@ Friend Module Ui
     Public ReadOnly Messages As New List(Of String)
     Public ReadOnly Answers As New Queue(Of DialogResult)
     Public ReadOnly Errors As New List(Of Exception)
-    ''' <summary>The path that the next file or folder dialog returns.</summary>
+    ''' <summary>The path that the next file or folder dialog returns; with none, a file dialog is cancelled.</summary>
     Public Choice As String
 
     Private Pump As Control
@@ -201,7 +201,10 @@ Friend Module Ui
             type.GetMethod(handler, Hidden).Invoke(form, {Nothing, EventArgs.Empty})
         ElseIf type.Name = "DialogForm" Then
             Dim dialog = type.GetField("owner", Hidden).GetValue(form)
-            If TypeOf dialog Is FileDialog Then
+            If TypeOf dialog Is FileDialog AndAlso Choice Is Nothing Then
+                form.DialogResult = DialogResult.Cancel
+                Return
+            ElseIf TypeOf dialog Is FileDialog Then
                 Dim box = CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(dialog), ComboBox)
                 box.Text = Choice
                 CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(dialog), Button).PerformClick()
