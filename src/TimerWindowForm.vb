@@ -36,8 +36,8 @@ Public Class TimerWindowForm
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         On Error GoTo L3
 
-        ' The main interval timer stays off while this window is open. It is re-enabled only in
-        ' the "再開" branch of Button1_Click.
+        ' The main interval timer stays off while this window is open. It is re-enabled in the
+        ' "再開" branch of Button1_Click, or at L3 when this Load fails.
         Form1.Timer1.Enabled = False
         ' The INI values are converted implicitly to numbers. An empty or non-numeric value raises
         ' an error, and On Error then jumps to L3 and closes the window. The same applies to the
@@ -135,8 +135,9 @@ Public Class TimerWindowForm
 
         End If
 
-        ' If either value is not "デフォルト", both are assigned, so both must then be numeric.
-        If TextWindowTop <> "デフォルト" Or TextWindowHeight <> "デフォルト" Then
+        ' Both are assigned only when neither is "デフォルト": the settings screen reads one
+        ' "デフォルト" as both.
+        If TextWindowTop <> "デフォルト" And TextWindowHeight <> "デフォルト" Then
             PictureBox2.Top = TextWindowTop
             PictureBox2.Height = TextWindowHeight
         End If
@@ -198,7 +199,8 @@ Public Class TimerWindowForm
 
         Exit Sub
 
-L3:     Me.Close()
+L3:     Form1.Timer1.Enabled = True
+        Me.Close()
 
     End Sub
 

@@ -41,6 +41,38 @@ Public Class BreakWindowTests
     End Sub
 
     <Fact>
+    Public Sub ATextWindowTopWithoutItsHeightKeepsTheDefaultTextWindow()
+        StartWith("TextWindowTop=120")
+        Run(Sub() Forms.Form1.Show())
+
+        Dim window = Run(Function()
+                             Forms.TimerWindowForm.Show()
+                             Return Forms.TimerWindowForm
+                         End Function)
+
+        Run(Sub()
+                Assert.True(window.TopMost) ' the last step of its Load
+                Assert.False(Forms.Form1.Timer1.Enabled)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ABreakWindowThatCannotLoadLeavesTheReminderRunning()
+        StartWith("TextFontSize=x")
+        Run(Sub() Forms.Form1.Show())
+
+        Dim window = Run(Function()
+                             Forms.TimerWindowForm.Show()
+                             Return Forms.TimerWindowForm
+                         End Function)
+
+        Run(Sub()
+                Assert.False(window.Visible)
+                Assert.True(Forms.Form1.Timer1.Enabled)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DefaultGazouOnShowsTheDefaultPictureAndTexts()
         StartWith("DefaultGazou=ON", "TextWindow=ON2")
         Run(Sub() Forms.Form1.Show())
