@@ -265,7 +265,8 @@ L0:
         If Not PictureBox1.ImageLocation = "" Then
 
             ' Any failure while releasing the images jumps to L0, which only drops the references
-            ' and closes the form.
+            ' and disposes the form. The form is closing already: closing it again there would
+            ' run this handler again.
             PictureBox1.Image.Dispose()
             PictureBox1.Image = Nothing 'GC回収される(ダブルバッファ用)
             PictureBox2.Image.Dispose()
@@ -279,7 +280,6 @@ L0:
 
         PictureBox1.Image = Nothing  'ダブルバッファだけ回収されない
         PictureBox2.Image = Nothing  'ダブルバッファだけ回収されない
-        Me.Close()
         MyBase.Dispose() 'GC回収される
         GC.Collect() '強制GC 
 
@@ -403,7 +403,7 @@ L0:
         Button1.Text = String.Empty
 
         ' ボタンに文字を描画します
-        e.Graphics.DrawString("休憩開始", myButton.Font, myBrush, e.ClipRectangle, format)
+        e.Graphics.DrawString("休憩開始", myButton.Font, myBrush, myButton.ClientRectangle, format)
 
         ' 後始末をします
         myBrush.Dispose()
@@ -432,7 +432,7 @@ L0:
         ReplayButton.Text = String.Empty
 
         ' ボタンに文字を描画します
-        e.Graphics.DrawString("♪", myButton.Font, myBrush, e.ClipRectangle, format)
+        e.Graphics.DrawString("♪", myButton.Font, myBrush, myButton.ClientRectangle, format)
 
         ' 後始末をします
         myBrush.Dispose()
