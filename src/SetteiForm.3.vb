@@ -133,7 +133,7 @@ Partial Public Class SetteiForm
 
             If 数字か(TimerFun.Text, DebugCheckBox.Checked) = True Then
                 ' The debug checkbox skips the minimum interval check, so intervals under 5
-                ' minutes can be saved. An interval of 0, which the timer cannot take, still gets it.
+                ' minutes can be saved. An interval of 0, which the timer cannot take, is still checked.
                 If DebugCheckBox.Checked = False Or TimerJikan.Text = 0 And TimerFun.Text = 0 Then
                     ' The 5-minute floor applies only when hours are 0. One hour and 0 minutes
                     ' passes.

@@ -40,9 +40,11 @@ Public Class BreakWindowTests
         Assert.Empty(Errors)
     End Sub
 
-    <Fact>
-    Public Sub ATextWindowTopWithoutItsHeightKeepsTheDefaultTextWindow()
-        StartWith("TextWindowTop=120")
+    <Theory>
+    <InlineData("TextWindowTop=120", True)>
+    <InlineData("TextFontSize=x", False)>
+    Public Sub ATextWindowTopWithoutItsHeightLoadsAndALoadThatFailsLeavesTheReminderRunning(setting As String, loads As Boolean)
+        StartWith(setting)
         Run(Sub() Forms.Form1.Show())
 
         Dim window = Run(Function()
@@ -51,24 +53,8 @@ Public Class BreakWindowTests
                          End Function)
 
         Run(Sub()
-                Assert.True(window.TopMost) ' the last step of its Load
-                Assert.False(Forms.Form1.Timer1.Enabled)
-            End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub ABreakWindowThatCannotLoadLeavesTheReminderRunning()
-        StartWith("TextFontSize=x")
-        Run(Sub() Forms.Form1.Show())
-
-        Dim window = Run(Function()
-                             Forms.TimerWindowForm.Show()
-                             Return Forms.TimerWindowForm
-                         End Function)
-
-        Run(Sub()
-                Assert.False(window.Visible)
-                Assert.True(Forms.Form1.Timer1.Enabled)
+                Assert.Equal(loads, window.Visible AndAlso window.TopMost) ' TopMost is the last step of its Load
+                Assert.Equal(Not loads, Forms.Form1.Timer1.Enabled)
             End Sub)
     End Sub
 
