@@ -20,6 +20,9 @@ Friend Module Ui
     ''' <summary>Starts the forms' thread, once.</summary>
     Private Sub Start()
         If Pump IsNot Nothing Then Return
+        ' Mono's file dialog opens on the desktop when its last folder is gone, and without that
+        ' folder it refuses every typed path.
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
         Dim ready As New ManualResetEvent(False)
         Dim thread As New Thread(
             Sub()
