@@ -287,7 +287,7 @@ err:
     ''' <summary>
     ''' This runs on MouseMove, so the tray tooltip is refreshed while the pointer is over the icon.
     ''' </summary>
-    Private Sub NotifyIcon1_MouseUp(sender As Object, e As MouseEventArgs) Handles NotifyIcon1.MouseMove
+    Private Sub NotifyIcon1_MouseMove(sender As Object, e As MouseEventArgs) Handles NotifyIcon1.MouseMove
 
         If TimerWindowForm.Button1.Text <> "休憩中" Then
 
@@ -303,7 +303,7 @@ err:
     ''' With both common files set, an individual file replaces the common one and mute is ignored.
     ''' With either one empty, only an individual file plays, and only when mute is off.
     ''' </summary>
-    Private Sub SoundButton1_Click(sender As Object, e As EventArgs) Handles SoundPlayButton1.Click
+    Private Sub SoundPlayButton1_Click(sender As Object, e As EventArgs) Handles SoundPlayButton1.Click
         Dim ini1 As String = SoundFileLabel1.Text()
         Dim ini2 As String = SoundFileLabel2.Text()
 
@@ -334,7 +334,7 @@ err:
         End If
     End Sub
 
-    Private Sub SoundButton2_Click(sender As Object, e As EventArgs) Handles SoundPlayButton2.Click
+    Private Sub SoundPlayButton2_Click(sender As Object, e As EventArgs) Handles SoundPlayButton2.Click
         Dim ini1 As String = SoundFileLabel1.Text()
         Dim ini2 As String = SoundFileLabel2.Text()
 

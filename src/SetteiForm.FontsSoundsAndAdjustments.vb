@@ -274,7 +274,7 @@ Partial Public Class SetteiForm
         End If
     End Sub
 
-    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles PlusButton01.Click
+    Private Sub PlusButton01_Click(sender As Object, e As EventArgs) Handles PlusButton01.Click
         ' An empty step would fail the implicit numeric conversion below, so it is turned into "0"
         ' first.
         If Zougen01.Text = "" Then
@@ -301,7 +301,7 @@ Partial Public Class SetteiForm
         End If
     End Sub
 
-    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles MinusButton01.Click
+    Private Sub MinusButton01_Click(sender As Object, e As EventArgs) Handles MinusButton01.Click
         If Zougen01.Text = "" Then
             Zougen01.Text = "0"
         End If
@@ -322,7 +322,7 @@ Partial Public Class SetteiForm
         End If
     End Sub
 
-    Private Sub DefaultSizeButton_Click_1(sender As Object, e As EventArgs) Handles DefaultSizeButton.Click
+    Private Sub DefaultSizeButton_Click(sender As Object, e As EventArgs) Handles DefaultSizeButton.Click
         ' Does nothing while TestForm is hidden.
         If TestForm.Visible = True Then
             TextWindowTopLabel.Text = "デフォルト"

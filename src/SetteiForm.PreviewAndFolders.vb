@@ -242,7 +242,7 @@ Partial Public Class SetteiForm
     ''' These defaults sit at or above every minimum in TestButton_Click: 319 x 165, a 1-hour work
     ''' timer (3600 s) and a 5-minute break (300 s).
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DefaultButton1.Click
+    Private Sub DefaultButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DefaultButton1.Click
 
         WindowX.Text = CStr(0)
         WindowY.Text = CStr(0)
@@ -321,7 +321,7 @@ Partial Public Class SetteiForm
     ''' Same steps as ImgButton1_Click, but for the break-end images, ImgFolder2 and the second grid
     ''' and counter.
     ''' </summary>
-    Private Sub ImgButton2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImgButton2.Click
+    Private Sub ImgButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImgButton2.Click
 
         Me.Enabled = False      ' フォームのコントロールを無効にする
         '関数フォルダダイアログの表示
@@ -367,7 +367,7 @@ Partial Public Class SetteiForm
     ''' <summary>
     ''' Cancelling the font dialog returns before the colour dialog and before anything is saved.
     ''' </summary>
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         Dim fd As New FontDialog
         fd.Font = TestForm.TextLabel1.Font '初期選択フォント

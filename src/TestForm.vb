@@ -320,7 +320,7 @@ L0:
 
 #Region "ウィンドウの大きさ・座標を設定画面に入力"
 
-    Private Sub InputButton_Click(sender As Object, e As EventArgs) Handles InputButton1.Click
+    Private Sub InputButton1_Click(sender As Object, e As EventArgs) Handles InputButton1.Click
 
         ' This is the inverse of Load: the Hosei offsets are added back so that Load's subtraction
         ' reproduces this position.
@@ -447,7 +447,7 @@ L0:
     ''' KeyPreview is on, so the arrow keys reach the form even when a button has focus. Handling
     ''' KeyUp moves one pixel per key release, not per auto-repeat.
     ''' </summary>
-    Private Sub Me_Keyup(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) _
+    Private Sub TestForm_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) _
                         Handles Me.KeyUp
 
         ' 方向キーで位置移動（1ピクセルずつ）

@@ -33,7 +33,7 @@ Public Class TimerWindowForm
         WritePrivateProfileString(ApName, KeyName, Param, Filename)
     End Sub
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub TimerWindowForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         On Error GoTo L3
 
         ' The main interval timer stays off while this window is open. It is re-enabled in the
@@ -204,7 +204,7 @@ L3:     Form1.Timer1.Enabled = True
 
     End Sub
 
-    Private Sub Form1_Closing(sender As Object, e As EventArgs) Handles MyBase.Closing
+    Private Sub TimerWindowForm_Closing(sender As Object, e As EventArgs) Handles MyBase.Closing
         On Error GoTo L0
 
         Form1.SoundStopButton.PerformClick()
@@ -399,7 +399,7 @@ L3:     Me.Close()
 
     End Sub
 
-    Private Sub TimerTestButton_Click(sender As Object, e As EventArgs) Handles TimerTestButton1.Click
+    Private Sub TimerTestButton1_Click(sender As Object, e As EventArgs) Handles TimerTestButton1.Click
         If Form1.Timer1.Enabled = False Then
             MsgBox("Form1.Timer1は停止しています。")
         Else
