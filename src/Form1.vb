@@ -32,8 +32,7 @@ Public Class Form1
 
         GetPrivateProfileString(ApName, KeyName, Defaults, ret, Len(ret), Filename)
         ' Keeps only the text before the first null; the rest of the buffer is padding.
-        ret = Strings.Left(ret, InStr(ret, vbNullChar) - 1)
-        GetIni = ret
+        Return Strings.Left(ret, InStr(ret, vbNullChar) - 1)
     End Function
 
     Public Sub PutIni(ByVal ApName As String, _
@@ -77,7 +76,7 @@ Public Class Form1
             Dim Timem As Double = GetIni("休憩タイマー_分", "TimerM", "", (My.Application.Info.DirectoryPath & "\設定\Config.ini"))
             Dim Time As Double = GetIni("休憩タイマー_秒", "TimerS", "", (My.Application.Info.DirectoryPath & "\設定\Config.ini"))
 
-            Dim [Default] As String = GetIni("デフォルト画像を使用", "DefaultGazou", "", (My.Application.Info.DirectoryPath & "\設定\Config.ini"))
+            Dim DefaultGazou As String = GetIni("デフォルト画像を使用", "DefaultGazou", "", (My.Application.Info.DirectoryPath & "\設定\Config.ini"))
 
             Dim WindowText As String = GetIni("テキストウィンドウ", "TextWindow", "", (My.Application.Info.DirectoryPath & "\設定\Config.ini"))
 
@@ -100,14 +99,12 @@ Public Class Form1
             ' An empty image folder falls back to the user's Pictures folder and is written back,
             ' so the next start reads it from the file.
             If Folder1 = "" Then
-                Dim myDocs As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.MyPictures)
-                Folder1 = myDocs
+                Folder1 = System.Environment.GetFolderPath(System.Environment.SpecialFolder.MyPictures)
                 PutIni("休憩開始画像フォルダ設定", "ImgFolder1", Folder1, (My.Application.Info.DirectoryPath & "\設定\Config.ini"))
             End If
 
             If Folder2 = "" Then
-                Dim myDocs As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.MyPictures)
-                Folder2 = myDocs
+                Folder2 = System.Environment.GetFolderPath(System.Environment.SpecialFolder.MyPictures)
                 PutIni("休憩終了画像フォルダ設定", "ImgFolder2", Folder2, (My.Application.Info.DirectoryPath & "\設定\Config.ini"))
             End If
 
@@ -128,7 +125,7 @@ Public Class Form1
 
             ' DefaultGazou, KanniLock and Screensaver have no default, so an empty value stops the
             ' program here.
-            If [Default] = "" Or Folder1 = "" Or Folder2 = "" Or _
+            If DefaultGazou = "" Or Folder1 = "" Or Folder2 = "" Or _
                 KanniLock = "" Or Screensaver = "" Then
                 MsgBox("Config.iniを正常に読み込めませんでした。" & vbCrLf & _
                         "設定項目が削除されている、設定項目に不正な値が入力されている等の原因が考えられます。")
@@ -304,14 +301,10 @@ err:
     ''' With either one empty, only an individual file plays, and only when mute is off.
     ''' </summary>
     Private Sub SoundPlayButton1_Click(sender As Object, e As EventArgs) Handles SoundPlayButton1.Click
-        Dim ini1 As String = SoundFileLabel1.Text()
-        Dim ini2 As String = SoundFileLabel2.Text()
-
-        If ini1 = "" Or ini2 = "" Then
+        If SoundFileLabel1.Text = "" Or SoundFileLabel2.Text = "" Then
             If KobetuSoundLabel.Text <> "" Then
                 If MuteCheckBox.Checked = True Then
                 Else
-                    Dim snd1 As String = KobetuSoundLabel.Text
                     mediaPlayer.URL = KobetuSoundLabel.Text
                     ' The label text is turned into an Integer; the player's volume runs from 0 to
                     ' 100.
@@ -321,12 +314,10 @@ err:
             End If
         Else
             If KobetuSoundLabel.Text = "" Then
-                Dim snd1 As String = SoundFileLabel1.Text
                 mediaPlayer.URL = SoundFileLabel1.Text
                 mediaPlayer.settings.volume = VolLabel.Text
                 mediaPlayer.controls.play()
             Else
-                Dim snd1 As String = KobetuSoundLabel.Text
                 mediaPlayer.URL = KobetuSoundLabel.Text
                 mediaPlayer.settings.volume = VolLabel.Text
                 mediaPlayer.controls.play()
@@ -335,14 +326,10 @@ err:
     End Sub
 
     Private Sub SoundPlayButton2_Click(sender As Object, e As EventArgs) Handles SoundPlayButton2.Click
-        Dim ini1 As String = SoundFileLabel1.Text()
-        Dim ini2 As String = SoundFileLabel2.Text()
-
-        If ini1 = "" Or ini2 = "" Then
+        If SoundFileLabel1.Text = "" Or SoundFileLabel2.Text = "" Then
             If KobetuSoundLabel.Text <> "" Then
                 If MuteCheckBox.Checked = True Then
                 Else
-                    Dim snd1 As String = KobetuSoundLabel.Text
                     mediaPlayer.URL = KobetuSoundLabel.Text
                     mediaPlayer.settings.volume = VolLabel.Text
                     mediaPlayer.controls.play()
@@ -350,12 +337,10 @@ err:
             End If
         Else
             If KobetuSoundLabel.Text = "" Then
-                Dim snd1 As String = SoundFileLabel2.Text
                 mediaPlayer.URL = SoundFileLabel2.Text
                 mediaPlayer.settings.volume = VolLabel.Text
                 mediaPlayer.controls.play()
             Else
-                Dim snd1 As String = KobetuSoundLabel.Text
                 mediaPlayer.URL = KobetuSoundLabel.Text
                 mediaPlayer.settings.volume = VolLabel.Text
                 mediaPlayer.controls.play()

@@ -21,7 +21,6 @@ Module Module1
     ByVal lpFileName As String) As Integer
 
     Public Function GetIni(ApName As String, KeyName As String, Defaults As String, Filename As String) As String
-        Dim RetStr As String
         Dim InpStr As String
         InpStr = Space(255)
 
@@ -29,16 +28,12 @@ Module Module1
         ' The API writes the value plus a terminating null into the 255-character buffer, and
         ' everything from the first null on is dropped. Values longer than 254 characters come
         ' back cut short.
-        RetStr = Left(InpStr, InStr(InpStr, Chr(0)) - 1)
-        GetIni = RetStr
-        Exit Function
-
+        Return Left(InpStr, InStr(InpStr, vbNullChar) - 1)
     End Function
 
     Public Sub PutIni(ApName As String, KeyName As String, Param As String, Filename As String)
         '　書き込む処理
         WritePrivateProfileString(ApName, KeyName, Param, Filename)
-        Exit Sub
     End Sub
 
     Public Sub フォルダ内の画像をランダムに表示1()
@@ -81,19 +76,16 @@ Module Module1
                 ' so C:\pics\cat.jpg uses C:\pics\cat.txt.
                 Dim KobetuTextfilepath As String = Path.GetDirectoryName(TimerWindowForm.PictureBox1.ImageLocation) & "\" & Path.GetFileNameWithoutExtension(TimerWindowForm.PictureBox1.ImageLocation) & ".txt"
                 If File.Exists(KobetuTextfilepath) Then  'ランダムに選ばれた画像が個別設定画像か確認
-                    Dim CTT1 As String = GetIni("テキスト", "Text1", "", KobetuTextfilepath)
-                    Dim CTT2 As String = GetIni("テキスト", "Text2", "", KobetuTextfilepath)
-                    TimerWindowForm.TextLabel1.Text = CTT1
-                    TimerWindowForm.TextLabel2.Text = CTT2
-                    Dim CTT3 As String = GetIni("テキストウィンドウ画像", "WindowPicture", "", KobetuTextfilepath)
-                    If CTT3 <> "" Then
-                        画像を読み込む(TimerWindowForm.PictureBox2, CTT3)
+                    TimerWindowForm.TextLabel1.Text = GetIni("テキスト", "Text1", "", KobetuTextfilepath)
+                    TimerWindowForm.TextLabel2.Text = GetIni("テキスト", "Text2", "", KobetuTextfilepath)
+                    Dim WindowPicture As String = GetIni("テキストウィンドウ画像", "WindowPicture", "", KobetuTextfilepath)
+                    If WindowPicture <> "" Then
+                        画像を読み込む(TimerWindowForm.PictureBox2, WindowPicture)
                     End If
 
-                    Dim Sound1Path As String = GetIni("音声", "Sound1", "", KobetuTextfilepath)
                     ' The label is set before the click, so it already holds this picture's Sound1
                     ' value when the button's click handler runs.
-                    Form1.KobetuSoundLabel.Text = Sound1Path
+                    Form1.KobetuSoundLabel.Text = GetIni("音声", "Sound1", "", KobetuTextfilepath)
                     Form1.SoundPlayButton1.PerformClick()
 
                     ' All three branches leave, and they differ only in the label value.
@@ -109,16 +101,13 @@ Module Module1
                     End If
 
                 Else 'ランダムに選ばれた画像が個別設定画像でない場合
-                    Dim CTT4 As String = GetIni("テキストウィンドウ", "TextWindow", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
                     ' ON2 hides the caption window just like OFF. A missing or unknown value
                     ' matches no case and leaves it visible, as set above.
-                    Select Case CTT4
+                    Select Case GetIni("テキストウィンドウ", "TextWindow", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
                         Case "ON1"
                             TimerWindowForm.PictureBox2.Visible = True
-                            Dim CTT5 As String = GetIni("デフォルトテキスト", "DefaultText1", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
-                            Dim CTT6 As String = GetIni("デフォルトテキスト", "DefaultText2", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
-                            TimerWindowForm.TextLabel1.Text = CTT5
-                            TimerWindowForm.TextLabel2.Text = CTT6
+                            TimerWindowForm.TextLabel1.Text = GetIni("デフォルトテキスト", "DefaultText1", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
+                            TimerWindowForm.TextLabel2.Text = GetIni("デフォルトテキスト", "DefaultText2", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
                         Case "OFF"
                             TimerWindowForm.PictureBox2.Visible = False
                         Case "ON2"
@@ -127,18 +116,15 @@ Module Module1
 
                     ' No per-picture file exists on this branch, so this returns the empty default
                     ' and replaces any sound path left from the previous picture.
-                    Dim Sound1Path As String = GetIni("音声", "Sound1", "", KobetuTextfilepath)
-                    Form1.KobetuSoundLabel.Text = Sound1Path
+                    Form1.KobetuSoundLabel.Text = GetIni("音声", "Sound1", "", KobetuTextfilepath)
                     Form1.SoundPlayButton1.PerformClick()
 
                 End If
                 '個別設定ファイル存在しない場合デフォルト設定で表示
             End If
         Else
-            Dim DefaultText1 As String = GetIni("デフォルトテキスト", "DefaultText1", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
-            Dim DefaultText2 As String = GetIni("デフォルトテキスト", "DefaultText2", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
-            TimerWindowForm.TextLabel1.Text = DefaultText1
-            TimerWindowForm.TextLabel2.Text = DefaultText2
+            TimerWindowForm.TextLabel1.Text = GetIni("デフォルトテキスト", "DefaultText1", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
+            TimerWindowForm.TextLabel2.Text = GetIni("デフォルトテキスト", "DefaultText2", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
 
             画像を読み込む(TimerWindowForm.PictureBox1, My.Application.Info.DirectoryPath & "\画像\デフォルト画像.jpg")
 
@@ -266,45 +252,36 @@ L0:
             TimerWindowForm.TextLabel2.Text = ""
             Dim KobetuTextfilepath As String = Path.GetDirectoryName(TimerWindowForm.PictureBox1.ImageLocation) & "\" & Path.GetFileNameWithoutExtension(TimerWindowForm.PictureBox1.ImageLocation) & ".txt"
             If File.Exists(KobetuTextfilepath) Then  'ランダムに選ばれた画像が個別設定画像か確認
-                Dim CTT1 As String = GetIni("テキスト", "Text3", "", KobetuTextfilepath)
-                Dim CTT2 As String = GetIni("テキスト", "Text4", "", KobetuTextfilepath)
-                TimerWindowForm.TextLabel1.Text = CTT1
-                TimerWindowForm.TextLabel2.Text = CTT2
-                Dim CTT3 As String = GetIni("テキストウィンドウ画像", "WindowPicture", "", KobetuTextfilepath)
-                If CTT3 <> "" Then
-                    画像を読み込む(TimerWindowForm.PictureBox2, CTT3)
+                TimerWindowForm.TextLabel1.Text = GetIni("テキスト", "Text3", "", KobetuTextfilepath)
+                TimerWindowForm.TextLabel2.Text = GetIni("テキスト", "Text4", "", KobetuTextfilepath)
+                Dim WindowPicture As String = GetIni("テキストウィンドウ画像", "WindowPicture", "", KobetuTextfilepath)
+                If WindowPicture <> "" Then
+                    画像を読み込む(TimerWindowForm.PictureBox2, WindowPicture)
                 End If
 
-                Dim Sound2Path As String = GetIni("音声", "Sound2", "", KobetuTextfilepath)
-                Form1.KobetuSoundLabel.Text = Sound2Path
+                Form1.KobetuSoundLabel.Text = GetIni("音声", "Sound2", "", KobetuTextfilepath)
                 Form1.SoundPlayButton2.PerformClick()
 
             Else 'ランダムに選ばれた画像が個別設定画像でない場合
-                Dim CTT4 As String = GetIni("テキストウィンドウ", "TextWindow", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
-                Select Case CTT4
+                Select Case GetIni("テキストウィンドウ", "TextWindow", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
                     Case "ON1"
                         TimerWindowForm.PictureBox2.Visible = True
-                        Dim CTT5 As String = GetIni("デフォルトテキスト", "DefaultText3", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
-                        Dim CTT6 As String = GetIni("デフォルトテキスト", "DefaultText4", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
-                        TimerWindowForm.TextLabel1.Text = CTT5
-                        TimerWindowForm.TextLabel2.Text = CTT6
+                        TimerWindowForm.TextLabel1.Text = GetIni("デフォルトテキスト", "DefaultText3", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
+                        TimerWindowForm.TextLabel2.Text = GetIni("デフォルトテキスト", "DefaultText4", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
                     Case "OFF"
                         TimerWindowForm.PictureBox2.Visible = False
                     Case "ON2"
                         TimerWindowForm.PictureBox2.Visible = False
                 End Select
 
-                Dim Sound2Path As String = GetIni("音声", "Sound2", "", KobetuTextfilepath)
-                Form1.KobetuSoundLabel.Text = Sound2Path
+                Form1.KobetuSoundLabel.Text = GetIni("音声", "Sound2", "", KobetuTextfilepath)
                 Form1.SoundPlayButton2.PerformClick()
             End If
             '個別設定ファイル存在しない場合デフォルト設定で表示
 
         Else
-            Dim DefaultText1 As String = GetIni("デフォルトテキスト", "DefaultText3", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
-            Dim DefaultText2 As String = GetIni("デフォルトテキスト", "DefaultText4", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
-            TimerWindowForm.TextLabel1.Text = DefaultText1
-            TimerWindowForm.TextLabel2.Text = DefaultText2
+            TimerWindowForm.TextLabel1.Text = GetIni("デフォルトテキスト", "DefaultText3", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
+            TimerWindowForm.TextLabel2.Text = GetIni("デフォルトテキスト", "DefaultText4", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
 
             画像を読み込む(TimerWindowForm.PictureBox1, My.Application.Info.DirectoryPath & "\画像\デフォルト画像.jpg")
 

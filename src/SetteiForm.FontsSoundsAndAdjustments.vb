@@ -137,21 +137,9 @@ Partial Public Class SetteiForm
     End Sub
 
     Private Shared Sub StartScreenSaver()
-
-        Dim hWnd As Integer
-        Dim wmsg As Integer
-        Dim wparam As Integer
-        Dim lparam As Integer
-
-
-        hWnd = TimerWindowForm.GetDesktopWindow()
-        wmsg = TimerWindowForm.WM_SYSCOMMAND        ' メニューコマンドワークかな
-        wparam = TimerWindowForm.SC_SCREENSAVE      ' スクリーンセーバー
-        lparam = 0
-
         ' Sends SC_SCREENSAVE as a system command to the desktop window. lparam is unused for this
         ' command.
-        TimerWindowForm.SendMessage(hWnd, wmsg, wparam, lparam)
+        TimerWindowForm.SendMessage(TimerWindowForm.GetDesktopWindow(), TimerWindowForm.WM_SYSCOMMAND, TimerWindowForm.SC_SCREENSAVE, 0)
     End Sub
 
     Public Shared Sub Main()

@@ -72,37 +72,37 @@ Partial Public Class SetteiForm
         Dim TimerSI As Double
         TimerSI = CDbl(GetIni("休憩タイマー_秒", "TimerS", "", My.Application.Info.DirectoryPath & "\設定\Config.ini"))
         Dim KanniLockI As String
-        KanniLockI = CStr(GetIni("簡易ロック", "KanniLock", "", My.Application.Info.DirectoryPath & "\設定\Config.ini"))
+        KanniLockI = GetIni("簡易ロック", "KanniLock", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
         Dim ScreensaverI As String
-        ScreensaverI = CStr(GetIni("スクリーンセーバー", "Screensaver", "", My.Application.Info.DirectoryPath & "\設定\Config.ini"))
+        ScreensaverI = GetIni("スクリーンセーバー", "Screensaver", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
         Dim TextWindowI As String
-        TextWindowI = CStr(GetIni("テキストウィンドウ", "TextWindow", "", My.Application.Info.DirectoryPath & "\設定\Config.ini"))
+        TextWindowI = GetIni("テキストウィンドウ", "TextWindow", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
         Dim TextWindowTopI As String
-        TextWindowTopI = CStr(GetIni("テキストウィンドウ", "TextWindowTop", "", My.Application.Info.DirectoryPath & "\設定\Config.ini"))
+        TextWindowTopI = GetIni("テキストウィンドウ", "TextWindowTop", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
         Dim TextWindowHeightI As String
-        TextWindowHeightI = CStr(GetIni("テキストウィンドウ", "TextWindowHeight", "", My.Application.Info.DirectoryPath & "\設定\Config.ini"))
+        TextWindowHeightI = GetIni("テキストウィンドウ", "TextWindowHeight", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
         Dim Text1TopI As String
-        Text1TopI = CStr(GetIni("テキストウィンドウ", "Text1Top", "", My.Application.Info.DirectoryPath & "\設定\Config.ini"))
+        Text1TopI = GetIni("テキストウィンドウ", "Text1Top", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
         Dim Text2TopI As String
-        Text2TopI = CStr(GetIni("テキストウィンドウ", "Text2Top", "", My.Application.Info.DirectoryPath & "\設定\Config.ini"))
+        Text2TopI = GetIni("テキストウィンドウ", "Text2Top", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
         Dim BreakTextI As String
-        BreakTextI = CStr(GetIni("休憩中テキスト", "BreakText1", "", My.Application.Info.DirectoryPath & "\設定\Config.ini"))
+        BreakTextI = GetIni("休憩中テキスト", "BreakText1", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
         Dim BreakText2I As String
-        BreakText2I = CStr(GetIni("休憩中テキスト", "BreakText2", "", My.Application.Info.DirectoryPath & "\設定\Config.ini"))
+        BreakText2I = GetIni("休憩中テキスト", "BreakText2", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
         Dim DefaultTextI As String
-        DefaultTextI = CStr(GetIni("デフォルトテキスト", "DefaultText1", "", My.Application.Info.DirectoryPath & "\設定\Config.ini"))
+        DefaultTextI = GetIni("デフォルトテキスト", "DefaultText1", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
         Dim DefaultText2I As String
-        DefaultText2I = CStr(GetIni("デフォルトテキスト", "DefaultText2", "", My.Application.Info.DirectoryPath & "\設定\Config.ini"))
+        DefaultText2I = GetIni("デフォルトテキスト", "DefaultText2", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
         Dim DefaultText3I As String
-        DefaultText3I = CStr(GetIni("デフォルトテキスト", "DefaultText3", "", My.Application.Info.DirectoryPath & "\設定\Config.ini"))
+        DefaultText3I = GetIni("デフォルトテキスト", "DefaultText3", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
         Dim DefaultText4I As String
-        DefaultText4I = CStr(GetIni("デフォルトテキスト", "DefaultText4", "", My.Application.Info.DirectoryPath & "\設定\Config.ini"))
+        DefaultText4I = GetIni("デフォルトテキスト", "DefaultText4", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
         Dim DefaultGazouI As String
-        DefaultGazouI = CStr(GetIni("デフォルト画像を使用", "DefaultGazou", "", My.Application.Info.DirectoryPath & "\設定\Config.ini"))
+        DefaultGazouI = GetIni("デフォルト画像を使用", "DefaultGazou", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
         Dim SoundFile1I As String
-        SoundFile1I = CStr(GetIni("休憩開始時音声ファイル", "SoundFile1", "", My.Application.Info.DirectoryPath & "\設定\Config.ini"))
+        SoundFile1I = GetIni("休憩開始時音声ファイル", "SoundFile1", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
         Dim SoundFile2I As String
-        SoundFile2I = CStr(GetIni("再開時音声ファイル", "SoundFile2", "", My.Application.Info.DirectoryPath & "\設定\Config.ini"))
+        SoundFile2I = GetIni("再開時音声ファイル", "SoundFile2", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
         Dim VolI As Integer
         VolI = CInt(GetIni("音量", "PlayerVolume", "", My.Application.Info.DirectoryPath & "\設定\Config.ini"))
 

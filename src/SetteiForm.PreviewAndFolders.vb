@@ -244,16 +244,16 @@ Partial Public Class SetteiForm
     ''' </summary>
     Private Sub DefaultButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DefaultButton1.Click
 
-        WindowX.Text = CStr(0)
-        WindowY.Text = CStr(0)
-        WindowW.Text = CStr(319)
-        WindowH.Text = CStr(165)
-        TimerJikan.Text = CStr(1)
-        TimerFun.Text = CStr(0)
-        TimerByou.Text = CStr(3600)
-        KyuukeiJikan.Text = CStr(0)
-        KyuukeiFun.Text = CStr(5)
-        KyuukeiByou.Text = CStr(300)
+        WindowX.Text = "0"
+        WindowY.Text = "0"
+        WindowW.Text = "319"
+        WindowH.Text = "165"
+        TimerJikan.Text = "1"
+        TimerFun.Text = "0"
+        TimerByou.Text = "3600"
+        KyuukeiJikan.Text = "0"
+        KyuukeiFun.Text = "5"
+        KyuukeiByou.Text = "300"
 
         'tstウィンドウへの処理
         TestForm.SetDesktopLocation(CInt(WindowX.Text), CInt(WindowY.Text))    '関数移行でtstウィンドウに適用
@@ -293,7 +293,7 @@ Partial Public Class SetteiForm
             ReDim Preserve fileListA(sizeA + fileListB.Length - 1)
             fileListB.CopyTo(fileListA, sizeA)
             Form1.ImgURLDataGridView1.Rows.Clear()        '関数クリアデータグリッドビュー
-            Form1.CountLabel1.Text = CStr(0)
+            Form1.CountLabel1.Text = "0"
             For Each sf As String In fileListA
                 Form1.ImgURLDataGridView1.Rows.Add(System.IO.Path.GetFullPath(sf))   '関数ファイル名をデータグリッドビューへ追加
                 ' The label text is converted to a number, increased by one and written back. The
@@ -342,7 +342,7 @@ Partial Public Class SetteiForm
             ReDim Preserve fileListA(sizeA + fileListB.Length - 1)
             fileListB.CopyTo(fileListA, sizeA)
             Form1.ImgURLDataGridView2.Rows.Clear()        '関数クリアデータグリッドビュー
-            Form1.CountLabel2.Text = CStr(0)
+            Form1.CountLabel2.Text = "0"
             For Each sf As String In fileListA
                 Form1.ImgURLDataGridView2.Rows.Add(System.IO.Path.GetFullPath(sf))   '関数ファイル名をデータグリッドビューへ追加
                 Form1.CountLabel2.Text = Form1.CountLabel2.Text + 1
@@ -400,29 +400,18 @@ Partial Public Class SetteiForm
             TestForm.TextLabel2.ForeColor = cd.Color
         End If
 
-        Dim a1, a2, a3, a4, a5, a6, a7, a8, a9 As String
         ' Saved values are read back from the preview label, so they record what is actually shown
         ' after both dialogs.
-        a1 = TestForm.TextLabel1.Font.Name
-        a2 = CStr(TestForm.TextLabel1.Font.Size)
-        a3 = CStr(TestForm.TextLabel1.Font.Style)
-        a4 = CStr(TestForm.TextLabel1.Font.Bold)
-        a5 = CStr(TestForm.TextLabel1.Font.Italic)
-        a6 = CStr(TestForm.TextLabel1.Font.Strikeout)
-        a7 = CStr(TestForm.TextLabel1.Font.Underline)
-        a8 = CStr(TestForm.TextLabel1.ForeColor.R)
-        a9 = CStr(TestForm.TextLabel1.ForeColor.G)
-        Dim b As String = CStr(TestForm.TextLabel1.ForeColor.B)
-        PutIni("テキストフォント", "TextFontName", a1, My.Application.Info.DirectoryPath & "\設定\Config.ini")
-        PutIni("テキストフォント", "TextFontSize", a2, My.Application.Info.DirectoryPath & "\設定\Config.ini")
-        PutIni("テキストフォント", "TextFontStyle", a3, My.Application.Info.DirectoryPath & "\設定\Config.ini")
-        PutIni("テキストフォント", "TextFontBold", a4, My.Application.Info.DirectoryPath & "\設定\Config.ini")
-        PutIni("テキストフォント", "TextFontItalic", a5, My.Application.Info.DirectoryPath & "\設定\Config.ini")
-        PutIni("テキストフォント", "TextFontStrikeout", a6, My.Application.Info.DirectoryPath & "\設定\Config.ini")
-        PutIni("テキストフォント", "TextFontUnderline", a7, My.Application.Info.DirectoryPath & "\設定\Config.ini")
-        PutIni("テキストフォント", "TextFontColorR", a8, My.Application.Info.DirectoryPath & "\設定\Config.ini")
-        PutIni("テキストフォント", "TextFontColorG", a9, My.Application.Info.DirectoryPath & "\設定\Config.ini")
-        PutIni("テキストフォント", "TextFontColorB", b, My.Application.Info.DirectoryPath & "\設定\Config.ini")
+        PutIni("テキストフォント", "TextFontName", TestForm.TextLabel1.Font.Name, My.Application.Info.DirectoryPath & "\設定\Config.ini")
+        PutIni("テキストフォント", "TextFontSize", TestForm.TextLabel1.Font.Size, My.Application.Info.DirectoryPath & "\設定\Config.ini")
+        PutIni("テキストフォント", "TextFontStyle", TestForm.TextLabel1.Font.Style, My.Application.Info.DirectoryPath & "\設定\Config.ini")
+        PutIni("テキストフォント", "TextFontBold", TestForm.TextLabel1.Font.Bold, My.Application.Info.DirectoryPath & "\設定\Config.ini")
+        PutIni("テキストフォント", "TextFontItalic", TestForm.TextLabel1.Font.Italic, My.Application.Info.DirectoryPath & "\設定\Config.ini")
+        PutIni("テキストフォント", "TextFontStrikeout", TestForm.TextLabel1.Font.Strikeout, My.Application.Info.DirectoryPath & "\設定\Config.ini")
+        PutIni("テキストフォント", "TextFontUnderline", TestForm.TextLabel1.Font.Underline, My.Application.Info.DirectoryPath & "\設定\Config.ini")
+        PutIni("テキストフォント", "TextFontColorR", TestForm.TextLabel1.ForeColor.R, My.Application.Info.DirectoryPath & "\設定\Config.ini")
+        PutIni("テキストフォント", "TextFontColorG", TestForm.TextLabel1.ForeColor.G, My.Application.Info.DirectoryPath & "\設定\Config.ini")
+        PutIni("テキストフォント", "TextFontColorB", TestForm.TextLabel1.ForeColor.B, My.Application.Info.DirectoryPath & "\設定\Config.ini")
 
     End Sub
 

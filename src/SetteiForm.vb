@@ -75,7 +75,6 @@ Partial Public Class SetteiForm
     ''' </summary>
     Public Function GetIni(ByVal ApName As String, ByVal KeyName As String, ByVal Defaults As String, ByVal Filename As String) As String
         Dim str As String
-        Dim returnString As String
 
         ' The 255-space buffer caps a read value at 254 characters, since the API also writes a
         ' terminating null into it; longer values come back cut short.
@@ -85,8 +84,7 @@ Partial Public Class SetteiForm
         ' InStr is 1-based, so subtracting one keeps only the text before the first null. Example:
         ' a stored value "12" fills the buffer as "12" plus a null, InStr returns 3, and Left
         ' keeps 2 characters.
-        returnString = Strings.Left(str, InStr(str, vbNullChar) - 1)
-        Return returnString
+        Return Strings.Left(str, InStr(str, vbNullChar) - 1)
     End Function
 
     ''' <summary>

@@ -24,12 +24,12 @@ Public Class TestForm
 #Region "INIファイル 読み込み"
 
     Function GetIni(ApName As String, KeyName As String, Defaults As String, Filename As String) As String
-        Dim ptr As String
-        ptr = Space(255)
-        GetPrivateProfileString(ApName, KeyName, Defaults, ptr, Len(ptr), Filename)
+        Dim buffer As String
+        buffer = Space(255)
+        GetPrivateProfileString(ApName, KeyName, Defaults, buffer, Len(buffer), Filename)
         ' The API writes a null-terminated string into the 255-space buffer, so the value is cut
         ' at the first NUL. Values longer than 254 characters come back truncated.
-        GetIni = Strings.Left((ptr), InStr((ptr), Chr(0)) - 1)
+        Return Strings.Left(buffer, InStr(buffer, vbNullChar) - 1)
     End Function
 
 #End Region
@@ -70,9 +70,7 @@ Public Class TestForm
         Byou = Byou2
         ' Whole seconds become h:mm:ss, e.g. 3725 shows as "01:02:05". From one day up, ToString
         ' adds a day part, e.g. 90000 shows as "1.01:00:00".
-        Dim ts As New TimeSpan(0, 0, Byou)
-        Dim str As String = ts.ToString()
-        TimerLabel.Text = str
+        TimerLabel.Text = New TimeSpan(0, 0, Byou).ToString()
         '--
 
         Me.SetDesktopLocation(X, Y)
@@ -190,8 +188,6 @@ Public Class TestForm
         'テキストのフォント反映--
         Dim TextFont As String
         TextFont = GetIni("テキストフォント", "TextFontName", "", My.Application.Info.DirectoryPath + "\設定\Config.ini")
-        Dim TextFontDel As String
-        TextFontDel = GetIni("テキストフォント", "TextFontStrikeout", "", My.Application.Info.DirectoryPath + "\設定\Config.ini")
         Dim MojiDai As Integer
         MojiDai = GetIni("テキストフォント", "TextFontSize", "", My.Application.Info.DirectoryPath + "\設定\Config.ini")
         Dim MojiStyle As Integer
@@ -219,8 +215,6 @@ Public Class TestForm
         'タイマーのフォント反映--
         Dim TimerFont As String
         TimerFont = GetIni("タイマーフォント", "TextFontName", "", My.Application.Info.DirectoryPath + "\設定\Config.ini")
-        Dim TimerFontDel As String
-        TimerFontDel = GetIni("タイマーフォント", "TextFontStrikeout", "", My.Application.Info.DirectoryPath + "\設定\Config.ini")
         Dim MojiDaiT As Integer
         MojiDaiT = GetIni("タイマーフォント", "TextFontSize", "", My.Application.Info.DirectoryPath + "\設定\Config.ini")
         Dim MojiStyleT As Integer
@@ -366,12 +360,12 @@ L0:
         ' so it does not loop.
         If Size.Width < 319 Then
             MsgBox("ウィンドウ幅は319以下に設定出来ません。")
-            Width = "319"
+            Width = 319
         End If
 
         If Size.Height < 165 Then
             MsgBox("ウィンドウ高さは165以下に設定出来ません。")
-            Height = "165"
+            Height = 165
         End If
 
     End Sub

@@ -24,9 +24,9 @@ Public Class TimerWindowForm
         Buf = Space(255)
         GetPrivateProfileString(ApName, KeyName, Defaults, Buf, Len(Buf), Filename)
         ' The API writes the value followed by a null character into the 255-space buffer, so the
-        ' text is cut at the first Chr(0). Example: "ON" comes back as "ON" plus a null, InStr
+        ' text is cut at the first vbNullChar. Example: "ON" comes back as "ON" plus a null, InStr
         ' gives 3, and Left keeps 2 characters. Values longer than 254 characters are truncated.
-        GetIni = Microsoft.VisualBasic.Left(Buf, InStr(Buf, Chr(0)) - 1)
+        Return Microsoft.VisualBasic.Left(Buf, InStr(Buf, vbNullChar) - 1)
     End Function
 
     Sub PutIni(ApName As String, KeyName As String, Param As String, Filename As String)
@@ -64,16 +64,12 @@ Public Class TimerWindowForm
 
         ' The rest countdown starts from TimerS seconds. Example: 300 displays as "00:05:00".
         Byou = TMSecond
-        Dim Time = New TimeSpan(0, 0, Byou)
-        Dim Str As String = Time.ToString
-        Me.TimerLabel.Text = Str
+        Me.TimerLabel.Text = New TimeSpan(0, 0, Byou).ToString
 
         ' Each time the window loads, one interval is added to the total use time. Example: with
         ' IntervalS=3600, the third showing gives 10800, which displays as "03:00:00".
         Form1.Goukei += INSecond
-        Dim Time2 = New TimeSpan(0, 0, Form1.Goukei)
-        Dim Str2 As String = Time2.ToString
-        Me.GoukeiLabel.Text = Str2
+        Me.GoukeiLabel.Text = New TimeSpan(0, 0, Form1.Goukei).ToString
 
 
         Me.SetDesktopLocation(Xzahyou, Yzahyou)
@@ -111,16 +107,12 @@ Public Class TimerWindowForm
             Select Case TextWindow
                 Case "ON1"
                     PictureBox2.Visible = True
-                    Dim Text1 As String = GetIni("デフォルトテキスト", "DefaultText1", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
-                    Dim Text2 As String = GetIni("デフォルトテキスト", "DefaultText2", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
-                    TextLabel1.Text = Text1
-                    TextLabel2.Text = Text2
+                    TextLabel1.Text = GetIni("デフォルトテキスト", "DefaultText1", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
+                    TextLabel2.Text = GetIni("デフォルトテキスト", "DefaultText2", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
                 Case "ON2"
                     PictureBox2.Visible = True
-                    Dim Text1 As String = GetIni("デフォルトテキスト", "DefaultText1", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
-                    Dim Text2 As String = GetIni("デフォルトテキスト", "DefaultText2", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
-                    TextLabel1.Text = Text1
-                    TextLabel2.Text = Text2
+                    TextLabel1.Text = GetIni("デフォルトテキスト", "DefaultText1", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
+                    TextLabel2.Text = GetIni("デフォルトテキスト", "DefaultText2", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
                 Case "OFF"
                     PictureBox2.Visible = False
             End Select
@@ -166,7 +158,6 @@ Public Class TimerWindowForm
         PictureBox2.Left -= PictureBox1.Left
 
         Dim TextFontName As String = GetIni("テキストフォント", "TextFontName", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
-        Dim TextFontStrikeout As String = GetIni("テキストフォント", "TextFontStrikeout", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
         Dim TextFontSize As Integer = GetIni("テキストフォント", "TextFontSize", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
         Dim TextFontStyle As Integer = GetIni("テキストフォント", "TextFontStyle", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
         ' The style is a FontStyle flag sum: Bold=1, Italic=2, Underline=4, Strikeout=8. Example:
@@ -183,7 +174,6 @@ Public Class TimerWindowForm
         TextLabel2.ForeColor = Color.FromArgb(TextFontColorR, TextFontColorG, TextFontColorB)
 
         Dim TextFontName2 As String = GetIni("タイマーフォント", "TextFontName", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
-        Dim TextFontStrikeout2 As String = GetIni("タイマーフォント", "TextFontStrikeout", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
         Dim TextFontSize2 As Integer = GetIni("タイマーフォント", "TextFontSize", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
         Dim TextFontStyle2 As Integer = GetIni("タイマーフォント", "TextFontStyle", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
         TimerLabel.Font = New Font(TextFontName2, TextFontSize2, CType(TextFontStyle2, FontStyle))
@@ -252,10 +242,8 @@ L0:
             Me.TextLabel1.Text = ""
             Me.TextLabel2.Text = ""
 
-            Dim BreakText1 As String = GetIni("休憩中テキスト", "BreakText1", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
-            Dim BreakText2 As String = GetIni("休憩中テキスト", "BreakText2", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
-            Me.TextLabel1.Text = BreakText1
-            Me.TextLabel2.Text = BreakText2
+            Me.TextLabel1.Text = GetIni("休憩中テキスト", "BreakText1", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
+            Me.TextLabel2.Text = GetIni("休憩中テキスト", "BreakText2", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
             ' The button stays disabled until the countdown reaches 0 and re-enables it.
             Me.Timer1.Enabled = True
             Me.Button1.Enabled = False
@@ -346,11 +334,7 @@ L0:
 
         Byou = Byou - 1
 
-        Dim Time = New TimeSpan(0, 0, Byou)
-
-        Dim Str As String = Time.ToString
-
-        Me.TimerLabel.Text = Str
+        Me.TimerLabel.Text = New TimeSpan(0, 0, Byou).ToString
 
         ' The break ends only when Byou reaches exactly 0, so TimerS must be at least 1.
         If Byou <> 0 Then
@@ -369,16 +353,12 @@ L0:
                 Select Case TextWindow
                     Case "ON1"
                         PictureBox2.Visible = True
-                        Dim Text3 As String = GetIni("デフォルトテキスト", "DefaultText3", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
-                        Dim Text4 As String = GetIni("デフォルトテキスト", "DefaultText4", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
-                        TextLabel1.Text = Text3
-                        TextLabel2.Text = Text4
+                        TextLabel1.Text = GetIni("デフォルトテキスト", "DefaultText3", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
+                        TextLabel2.Text = GetIni("デフォルトテキスト", "DefaultText4", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
                     Case "ON2"
                         PictureBox2.Visible = True
-                        Dim Text3 As String = GetIni("デフォルトテキスト", "DefaultText3", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
-                        Dim Text4 As String = GetIni("デフォルトテキスト", "DefaultText4", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
-                        TextLabel1.Text = Text3
-                        TextLabel2.Text = Text4
+                        TextLabel1.Text = GetIni("デフォルトテキスト", "DefaultText3", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
+                        TextLabel2.Text = GetIni("デフォルトテキスト", "DefaultText4", "", My.Application.Info.DirectoryPath & "\設定\Config.ini")
                     Case "OFF"
                         PictureBox2.Visible = False
                 End Select
