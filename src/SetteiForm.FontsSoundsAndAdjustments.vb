@@ -408,30 +408,30 @@ Partial Public Class SetteiForm
     End Sub
 
     Private Sub WindowX_KeyPress(sender As Object, e As KeyPressEventArgs) Handles WindowX.KeyPress
-        ' Digits, "-" and backspace (ChrW(8)) pass. Handled = True drops any other key before it
+        ' Digits, "-" and backspace (ControlChars.Back) pass. Handled = True drops any other key before it
         ' reaches the box.
-        If IsNumeric(e.KeyChar) = False And e.KeyChar <> "-" And e.KeyChar <> ChrW(8) Then
+        If IsNumeric(e.KeyChar) = False And e.KeyChar <> "-" And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
             MsgBox("整数を入力して下さい。")
         End If
     End Sub
 
     Private Sub WindowY_KeyPress(sender As Object, e As KeyPressEventArgs) Handles WindowY.KeyPress
-        If IsNumeric(e.KeyChar) = False And e.KeyChar <> "-" And e.KeyChar <> ChrW(8) Then
+        If IsNumeric(e.KeyChar) = False And e.KeyChar <> "-" And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
             MsgBox("整数を入力して下さい。")
         End If
     End Sub
 
     Private Sub WindowXHosei_KeyPress(sender As Object, e As KeyPressEventArgs) Handles WindowXHosei.KeyPress
-        If IsNumeric(e.KeyChar) = False And e.KeyChar <> "-" And e.KeyChar <> ChrW(8) Then
+        If IsNumeric(e.KeyChar) = False And e.KeyChar <> "-" And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
             MsgBox("整数を入力して下さい。")
         End If
     End Sub
 
     Private Sub WindowYHosei_KeyPress(sender As Object, e As KeyPressEventArgs) Handles WindowYHosei.KeyPress
-        If IsNumeric(e.KeyChar) = False And e.KeyChar <> "-" And e.KeyChar <> ChrW(8) Then
+        If IsNumeric(e.KeyChar) = False And e.KeyChar <> "-" And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
             MsgBox("整数を入力して下さい。")
         End If
@@ -439,21 +439,21 @@ Partial Public Class SetteiForm
 
     Private Sub WindowW_KeyPress(sender As Object, e As KeyPressEventArgs) Handles WindowW.KeyPress
         ' No "-" is let through here, so only unsigned numbers can be typed.
-        If IsNumeric(e.KeyChar) = False And e.KeyChar <> ChrW(8) Then
+        If IsNumeric(e.KeyChar) = False And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
             MsgBox("整数を入力して下さい。")
         End If
     End Sub
 
     Private Sub WindowH_KeyPress(sender As Object, e As KeyPressEventArgs) Handles WindowH.KeyPress
-        If IsNumeric(e.KeyChar) = False And e.KeyChar <> ChrW(8) Then
+        If IsNumeric(e.KeyChar) = False And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
             MsgBox("整数を入力して下さい。")
         End If
     End Sub
 
     Private Sub TimerJikan_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TimerJikan.KeyPress
-        If IsNumeric(e.KeyChar) = False And e.KeyChar <> ChrW(8) Then
+        If IsNumeric(e.KeyChar) = False And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
             MsgBox("整数を入力して下さい。")
         End If
@@ -465,7 +465,7 @@ Partial Public Class SetteiForm
             Exit Sub
         End If
 
-        If IsNumeric(e.KeyChar) = False And e.KeyChar <> ChrW(8) Then
+        If IsNumeric(e.KeyChar) = False And e.KeyChar <> ControlChars.Back Then
             e.Handled = True
             MsgBox("整数を入力して下さい。")
         End If

@@ -3,9 +3,9 @@ Partial Public Class SetteiForm
 
     Private Sub TimerByou_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles TimerByou.KeyPress
 
-        ' Only digits and backspace (Chr(8)) get through. Without the backspace test, wrong
+        ' Only digits and backspace (ControlChars.Back) get through. Without the backspace test, wrong
         ' entries could not be deleted. Any other key is dropped and the user is warned about it.
-        If Not (IsNumeric(e.KeyChar) Or e.KeyChar = Chr(8)) Then
+        If Not (IsNumeric(e.KeyChar) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = True
             MsgBox("整数を入力して下さい。")
         End If
@@ -15,7 +15,7 @@ Partial Public Class SetteiForm
 
     Private Sub KyuukeiJikan_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles KyuukeiJikan.KeyPress
 
-        If Not (IsNumeric(e.KeyChar) Or e.KeyChar = Chr(8)) Then
+        If Not (IsNumeric(e.KeyChar) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = True
             MsgBox("整数を入力して下さい。")
         End If
@@ -26,7 +26,7 @@ Partial Public Class SetteiForm
         ' number.
         If DebugCheckBox.Checked Then Exit Sub
 
-        If Not (IsNumeric(e.KeyChar) Or e.KeyChar = Chr(8)) Then
+        If Not (IsNumeric(e.KeyChar) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = True
             MsgBox("整数を入力して下さい。")
         End If
@@ -34,35 +34,35 @@ Partial Public Class SetteiForm
 
     Private Sub KyuukeiByou_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles KyuukeiByou.KeyPress
 
-        If Not (IsNumeric(e.KeyChar) Or e.KeyChar = Chr(8)) Then
+        If Not (IsNumeric(e.KeyChar) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = True
             MsgBox("整数を入力して下さい。")
         End If
     End Sub
 
     Private Sub Zougen01_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Zougen01.KeyPress
-        If Not (IsNumeric(e.KeyChar) Or e.KeyChar = Chr(8)) Then
+        If Not (IsNumeric(e.KeyChar) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = True
             MsgBox("整数を入力して下さい。")
         End If
     End Sub
 
     Private Sub Zougen02_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Zougen02.KeyPress
-        If Not (IsNumeric(e.KeyChar) Or e.KeyChar = Chr(8)) Then
+        If Not (IsNumeric(e.KeyChar) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = True
             MsgBox("整数を入力して下さい。")
         End If
     End Sub
 
     Private Sub Zougen03_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Zougen03.KeyPress
-        If Not (IsNumeric(e.KeyChar) Or e.KeyChar = Chr(8)) Then
+        If Not (IsNumeric(e.KeyChar) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = True
             MsgBox("整数を入力して下さい。")
         End If
     End Sub
 
     Private Sub VolTextBox_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles VolTextBox.KeyPress
-        If Not (IsNumeric(e.KeyChar) Or e.KeyChar = Chr(8)) Then
+        If Not (IsNumeric(e.KeyChar) Or e.KeyChar = ControlChars.Back) Then
             e.Handled = True
             MsgBox("整数を入力して下さい。")
         End If
