@@ -1,4 +1,4 @@
-''' <summary>Job 3, taking the break, and the countdown, lock and screensaver rules.</summary>
+''' <summary>Taking the break, and the countdown, lock and screensaver rules.</summary>
 Public Class BreakTests
     Public Sub New()
         Reset()

@@ -1,4 +1,4 @@
-''' <summary>Job 2, the break window, and the random pickers it rests on.</summary>
+''' <summary>The break window, and the random pickers it rests on.</summary>
 Public Class BreakWindowTests
     Public Sub New()
         Reset()

@@ -1,4 +1,4 @@
-''' <summary>Job 9, the per-picture settings text.</summary>
+''' <summary>The per-picture settings text.</summary>
 Public Class KobetuTextTests
     Private ReadOnly Template As String = "[テキスト]" & vbCrLf & "Text1=" & vbCrLf & "Text2=" & vbCrLf & "Text3=" & vbCrLf & "Text4=" & vbCrLf & vbCrLf &
         "[テキストウィンドウ画像]" & vbCrLf & "WindowPicture=" & vbCrLf & vbCrLf & "[セット画像]" & vbCrLf & "SetPicture=" & vbCrLf & vbCrLf &

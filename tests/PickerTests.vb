@@ -1,4 +1,4 @@
-''' <summary>Job 7, the pickers of the settings screen (the dialogs are answered by the helper).</summary>
+''' <summary>The pickers of the settings screen (the dialogs are answered by the helper).</summary>
 Public Class PickerTests
     Private ReadOnly settings As Breakfirst.SetteiForm
 

@@ -1,4 +1,4 @@
-''' <summary>Job 8, the test preview (TestForm), and its adjustments.</summary>
+''' <summary>The test preview (TestForm), and its adjustments.</summary>
 Public Class PreviewTests
     Private ReadOnly settings As Breakfirst.SetteiForm
 

@@ -1,4 +1,4 @@
-''' <summary>Job 6, the settings screen, and the rules of saving it.</summary>
+''' <summary>The settings screen, and the rules of saving it.</summary>
 Public Class SettingsTests
     Public Sub New()
         Reset()

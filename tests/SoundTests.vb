@@ -1,4 +1,4 @@
-''' <summary>Job 4, the sounds, and the rules of the sound choice.</summary>
+''' <summary>The sounds, and the rules of the sound choice.</summary>
 Public Class SoundTests
     Public Sub New()
         Reset()

@@ -1,4 +1,4 @@
-''' <summary>Job 1, the start (Form1_Load), and its rules.</summary>
+''' <summary>The start (Form1_Load), and its rules.</summary>
 Public Class StartTests
     Public Sub New()
         Reset()

@@ -1,4 +1,4 @@
-''' <summary>Job 5, the tray icon and its menu.</summary>
+''' <summary>The tray icon and its menu.</summary>
 Public Class TrayTests
     Public Sub New()
         Reset()
